@@ -67,7 +67,7 @@ Public Class frmMain
             ' exist, or FileCopy raises.
             BackFileName = "pelvilor_" & Now.Year & Format(Now.Month, "00") & Format(Now.Day, "00") & "_" & Format(Now.Hour, "00") & Format(Now.Minute, "00") & Format(Now.Second, "00") & ".mdb"
 
-            FileCopy(strPic & "\pelvilor.mdb", strPic & "\backup\" & BackFileName)
+            FileCopy(strPic & "\asdpark.mdb", strPic & "\backup\" & BackFileName)
         End If
     End Sub
 
@@ -101,7 +101,7 @@ Public Class frmMain
             Dim BackFileName As String
             BackFileName = "pelvilor_" & Now.Year & Format(Now.Month, "00") & Format(Now.Day, "00") & "_" & Format(Now.Hour, "00") & Format(Now.Minute, "00") & Format(Now.Second, "00") & ".mdb"
 
-            FileCopy(strPic & "\pelvilor.mdb", strPic & "\backup\" & BackFileName)
+            FileCopy(strPic & "\asdpark.mdb", strPic & "\backup\" & BackFileName)
         End If
 
         '启动Socket监听线程
@@ -124,7 +124,7 @@ Public Class frmMain
             CurComThread.Start()
         End If
 
-        cn_State.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strPic & "\\pelvilor.mdb"
+        cn_State.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strPic & "\\asdpark.mdb"
         cn_State.Open()
 
         If isAdmin = True Then
@@ -347,7 +347,7 @@ myExt:
                 Dim BackFileName As String
                 BackFileName = "pelvilor_" & Now.Year & Format(Now.Month, "00") & Format(Now.Day, "00") & "_" & Format(Now.Hour, "00") & Format(Now.Minute, "00") & Format(Now.Second, "00") & ".mdb"
 
-                FileCopy(strPic & "\pelvilor.mdb", strPic & "\backup\" & BackFileName)
+                FileCopy(strPic & "\asdpark.mdb", strPic & "\backup\" & BackFileName)
 
                 '恢复Back标志
                 strBackUpDay = strNowDay

@@ -106,7 +106,7 @@ Public Class frmSetup
         cmmd = New OleDbCommand
         Dim AppPath As String = Application.StartupPath
         ' The database file is looked up in the executable's startup folder.
-        cnn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & AppPath & "\\pelvilor.mdb"
+        cnn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & AppPath & "\\asdpark.mdb"
         cnn.Open()
         cmmd.Connection = cnn
         ' There is no WHERE clause, so every row in SysInfo receives these values.

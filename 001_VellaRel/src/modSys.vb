@@ -106,7 +106,7 @@ Module modSys
             Dim strStart As String = System.Windows.Forms.Application.StartupPath
             ' Shell starts the tool without waiting for it to finish.
             Shell(strStart + "\ChangeDateTime.exe", AppWinStyle.NormalFocus)
-            cnn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" + strStart + "\\pelvilor.mdb"
+            cnn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" + strStart + "\\asdpark.mdb"
             cnn.Open()
             cmd.Connection = cnn
             cmd.CommandText = "Select * From Sysinfo"
