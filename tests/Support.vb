@@ -1,0 +1,90 @@
+Imports System.Collections.Generic
+Imports System.Globalization
+Imports System.IO
+Imports System.Reflection
+Imports Mono.Data.Sqlite
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>What the tests share: a fresh asdpark.mdb in the programs' folder, SQL against it, the
+''' culture that VellaRel's start sets, and answers to the modal boxes that the code opens.</summary>
+Public Module Support
+    Public ReadOnly Folder As String = Application.StartupPath
+    Public ReadOnly DbFile As String = Path.Combine(Folder, "asdpark.mdb")
+
+    ''' <summary>Makes asdpark.mdb anew from the shipped schema, sets the program's culture and
+    ''' loads SysInfo from the new file, as frmMain's start does.</summary>
+    Public Sub NewDatabase(ParamArray setup() As String)
+        Dim culture As New CultureInfo("zh-CN")
+        culture.DateTimeFormat.ShortDatePattern = "yyyy-MM-dd"
+        culture.DateTimeFormat.LongTimePattern = "HH:mm:ss"
+        CultureInfo.DefaultThreadCurrentCulture = culture
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+        SqliteConnection.ClearAllPools()
+        File.Delete(DbFile)
+        Directory.CreateDirectory(Path.Combine(Folder, "backup"))
+        Sql(File.ReadAllText(Path.Combine(Folder, "asdpark.sql")))
+        For Each s As String In setup
+            Sql(s)
+        Next
+        VellaRel.modSys.isAdmin = False
+        Assert.True(VellaRel.modSys.GetSysInfo())
+    End Sub
+
+    ''' <summary>Runs SQL against asdpark.mdb and gives the rows it returns.</summary>
+    Public Function Sql(ByVal text As String) As List(Of Object())
+        Dim rows As New List(Of Object())
+        Using cn As New SqliteConnection("Data Source=" & DbFile & ";Default Timeout=30")
+            cn.Open()
+            Using cmd As New SqliteCommand(text, cn), r As SqliteDataReader = cmd.ExecuteReader()
+                While r.Read()
+                    Dim row(r.FieldCount - 1) As Object
+                    r.GetValues(row)
+                    rows.Add(row)
+                End While
+            End Using
+        End Using
+        Return rows
+    End Function
+
+    ''' <summary>The first value of the first row.</summary>
+    Public Function Scalar(ByVal text As String) As Object
+        Return Sql(text)(0)(0)
+    End Function
+
+    ''' <summary>Runs the action while a timer on this thread answers each modal box it opens:
+    ''' message boxes with Yes (or No), the input box with the given text, and a file dialog with
+    ''' the given file name. Gives the texts of the boxes, in order.</summary>
+    Public Function Answering(ByVal action As Action, Optional ByVal input As String = "", Optional ByVal yes As Boolean = True, Optional ByVal fileName As String = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If Not f.Modal OrElse f.IsDisposed Then Continue For
+                    Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                    If text IsNot Nothing Then
+                        seen.Add(CStr(text.GetValue(f)))
+                        f.DialogResult = If(yes, DialogResult.Yes, DialogResult.No)
+                    ElseIf fileName IsNot Nothing AndAlso f.GetType().FullName.Contains("FileDialog") Then
+                        seen.Add(f.Text)
+                        CType(f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f), FileDialog).FileName = fileName
+                        f.DialogResult = DialogResult.OK
+                    Else
+                        seen.Add(String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+                        For Each t As TextBox In f.Controls.OfType(Of TextBox)()
+                            t.Text = input
+                        Next
+                        f.DialogResult = DialogResult.OK
+                    End If
+                Next
+            End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Dispose()
+        End Try
+        Return seen
+    End Function
+End Module
