@@ -52,6 +52,33 @@ Public Module Support
         Return Sql(text)(0)(0)
     End Function
 
+    ''' <summary>Waits up to 10 s for a condition, such as a row that a handset thread writes.</summary>
+    Public Sub WaitFor(ByVal condition As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(10)
+        While Not condition()
+            If Now > until Then Throw New TimeoutException("condition not met")
+            Threading.Thread.Sleep(50)
+        End While
+    End Sub
+
+    ''' <summary>Starts frmMain as the program does, behind its licence prompt, which is refused;
+    ''' its load and its first status tick run, and that tick closes it.</summary>
+    Public Function RunMainUntilClosed(Optional ByVal beforeTick As Action(Of VellaRel.frmMain) = Nothing) As VellaRel.frmMain
+        Dim main As New VellaRel.frmMain
+        Answering(Sub()
+                      main.Show()
+                      If beforeTick IsNot Nothing Then beforeTick(main)
+                      Dim until As Date = Now.AddSeconds(10)
+                      While Not main.IsDisposed And Now < until
+                          Application.DoEvents()
+                          Threading.Thread.Sleep(20)
+                      End While
+                  End Sub)
+        Assert.True(main.IsDisposed)
+        VellaRel.modDataIN.isThreadOut = False
+        Return main
+    End Function
+
     ''' <summary>Runs the action while a timer on this thread answers each modal box it opens:
     ''' message boxes with Yes (or No), the input box with the given text, and a file dialog with
     ''' the given file name. Gives the texts of the boxes, in order.</summary>

@@ -318,7 +318,7 @@ GOOUT:
 
         ' The park ID is the hex text of byte 28 followed by byte 29. For example, &H01, &H05
         ' gives "105", which is then mapped to a park name.
-        If str35Data(29).ToString.Length = 1 Then
+        If Hex(str35Data(29)).Length = 1 Then
             strParkNo = Hex(str35Data(28)) & "0" & Hex(str35Data(29))
         Else
             strParkNo = Hex(str35Data(28)) & Hex(str35Data(29))
@@ -464,7 +464,7 @@ GOOUT:
         dbPayMoney = 0
         ' Bytes 19-20 are the whole part as one hex number, and byte 21 is hundredths in plain
         ' binary. For example, &H01, &H2C, &H32 gives &H12C = 300 plus 50/100 = 300.5.
-        If str35Data(20).ToString.Length = 1 Then
+        If Hex(str35Data(20)).Length = 1 Then
             dbPayMoney = CLng("&H" & Hex(str35Data(19)) & "0" & Hex(str35Data(20))) + str35Data(21) / 100
         Else
             strTempHex = "&H" & Hex(str35Data(19)) & Hex(str35Data(20))
@@ -473,7 +473,7 @@ GOOUT:
         End If
 
         dbLeftMoney = 0
-        If str35Data(23).ToString.Length = 1 Then
+        If Hex(str35Data(23)).Length = 1 Then
             dbLeftMoney = CLng("&H" & Hex(str35Data(22)) & "0" & Hex(str35Data(23))) + str35Data(24) / 100
         Else
             dbLeftMoney = CLng("&H" & Hex(str35Data(22)) & Hex(str35Data(23))) + str35Data(24) / 100
@@ -486,7 +486,7 @@ GOOUT:
         strCardNo = ""
         ' The card number is stored low byte first. For example, byte 26 = &H34 and byte 27 = &H12
         ' give &H1234 = 4660.
-        If str35Data(26).ToString.Length = 1 Then
+        If Hex(str35Data(26)).Length = 1 Then
             strCardNo = CStr(CLng("&H" & Hex(str35Data(27)) & "0" & Hex(str35Data(26))))
         Else
             strTempCardNo = "&H" & Hex(str35Data(27)) & Hex(str35Data(26))
@@ -494,7 +494,7 @@ GOOUT:
         End If
 
         strParkNo = ""
-        If str35Data(29).ToString.Length = 1 Then
+        If Hex(str35Data(29)).Length = 1 Then
             strParkNo = Hex(str35Data(28)) & "0" & Hex(str35Data(29))
         Else
             strParkNo = Hex(str35Data(28)) & Hex(str35Data(29))
@@ -517,8 +517,9 @@ GOOUT:
 
         strKCISDate = ""
         ' The same bytes 31-33 read as BCD form a card date. For example, &H25, &H06, &H30 gives
-        ' "2025-6-30", because CLng drops leading zeros.
-        strKCISDate = "20" & CLng(Hex(str35Data(31))) & "-" & CLng(Hex(str35Data(32))) & "-" & CLng(Hex(str35Data(33)))
+        ' "2025-6-30", because Val drops leading zeros. A byte that is no BCD digit pair, such as a
+        ' count, reads up to its first hex letter and does not throw.
+        strKCISDate = "20" & Val(Hex(str35Data(31))) & "-" & Val(Hex(str35Data(32))) & "-" & Val(Hex(str35Data(33)))
 
         '进出记录
         If intINOutType = 3 Then
@@ -544,7 +545,7 @@ GOOUT:
 
                 ' This type takes its amount from bytes 3-5, not 19-21: bytes 3-4 are the whole
                 ' part and byte 5 is hundredths.
-                dbPayMoney = Val("&H" + Hex(str35Data(3)) & IIf(str35Data(4).ToString.Length = 1, "0" + Hex(str35Data(4)), Hex(str35Data(4)))) + str35Data(5) / 100
+                dbPayMoney = Val("&H" + Hex(str35Data(3)) & IIf(Hex(str35Data(4)).Length = 1, "0" + Hex(str35Data(4)), Hex(str35Data(4)))) + str35Data(5) / 100
                 cmdTest.CommandText = "Insert into dutyinout (DutyCardNo,DutyInTime,DutyInMoney,ParkNo,HandNo) values (" & strCardNo & ",'" & strIntime & "'," & dbPayMoney & ",?,'" & strHandNo & "')"
                 cmdTest.Parameters.AddWithValue("@ParkNo", If(strParkNo, ""))
 
@@ -564,7 +565,7 @@ GOOUT:
             dr.Read()
             intID = dr.Item(0)
             dr.Close()
-            dbPayMoney = Val("&H" & Hex(str35Data(3)) & Hex(str35Data(4))) + str35Data(5) / 100
+            dbPayMoney = Val("&H" & Hex(str35Data(3)) & Right("0" & Hex(str35Data(4)), 2)) + str35Data(5) / 100
 
             cmdTest.CommandText = "Update DutyInOut Set DutyOutTime='" & strOuttime & "',DutyOutMoney=" & dbPayMoney & " where id=" & intID
             cmdTest.ExecuteNonQuery()
@@ -741,17 +742,14 @@ GOOUT:
                 End If
             Next
             '完成更新数据库操作
-
-
-            cmdTest.CommandText = "update ParkInfo set FreeParkNums=" & intDataNums & " Where ParkNo=?"
-            cmdTest.Parameters.AddWithValue("@ParkNo", If(strParkNo, ""))
-            cmdTest.ExecuteNonQuery()
-            cmdTest.Parameters.Clear()
-
-
+            ' ParkInfo rows are keyed by ParkID, so the row of the park whose name matched is updated.
             For intPaiChe = 1 To SysInfo.intParkNums
                 If SysInfo.ParkName(intPaiChe) = strParkNo Then
                     SysInfo.intParkFreeNums(intPaiChe) = intDataNums
+                    cmdTest.CommandText = "update ParkInfo set FreeParkNums=" & intDataNums & " Where ParkNo=?"
+                    cmdTest.Parameters.AddWithValue("@ParkNo", If(SysInfo.ParkID(intPaiChe), ""))
+                    cmdTest.ExecuteNonQuery()
+                    cmdTest.Parameters.Clear()
                 End If
 
             Next
@@ -853,9 +851,9 @@ GOOUT:
 
             If strShoudongPS.Length = 1 Then strShoudongPS = "0" & strShoudongPS
 
-            ' These hex strings join without padding the low byte.
-            intSFs = Val("&H" & Hex(str35Data(3)) & Hex(str35Data(4)))
-            intSK = Val("&H" & Hex(str35Data(5)) & Hex(str35Data(6)))
+            ' Each low byte is padded to two hex digits before the join.
+            intSFs = Val("&H" & Hex(str35Data(3)) & Right("0" & Hex(str35Data(4)), 2))
+            intSK = Val("&H" & Hex(str35Data(5)) & Right("0" & Hex(str35Data(6)), 2))
             '数据整理完成
             If intINOutType = 13 Then
                 '数据库部分
@@ -990,7 +988,7 @@ GOOUT:
 
         ' The handstatus key is the raw park ID plus the handset, the same form as the number read
         ' at connect time, for example "123" + "05".
-        strParkNo = Hex(str35Data(28)) & Hex(str35Data(29))
+        strParkNo = Hex(str35Data(28)) & Right("0" & Hex(str35Data(29)), 2)
         If strParkNo.Length = 1 Then strParkNo = "00" & strParkNo
         If strParkNo.Length = 2 Then strParkNo = "0" & strParkNo
 
@@ -1002,7 +1000,7 @@ GOOUT:
         MsConn.Close()
 
         If SysInfo.IsShowInfo = True Then
-            strParkNo = Hex(str35Data(28)) & Hex(str35Data(29))
+            strParkNo = Hex(str35Data(28)) & Right("0" & Hex(str35Data(29)), 2)
             If strParkNo.Length = 1 Then strParkNo = "00" & strParkNo
             If strParkNo.Length = 2 Then strParkNo = "0" & strParkNo
             If intINOutType = 0 Or intINOutType = 1 Then
