@@ -54,10 +54,9 @@ Module modSys
             SaveSetting("VellaRel", "Setting", "IsReg", 1)
             SaveSetting("VellaRel", "Setting", "Pswd", JMPswd("123456"))
 
-        Else
-            ' The registry holds the shifted form, and strPswd keeps the plain text.
-            strPswd = GetPswd(GetSetting("VellaRel", "Setting", "Pswd", ""))
         End If
+        ' The registry holds the shifted form, and strPswd keeps the plain text, on the first run too.
+        strPswd = GetPswd(GetSetting("VellaRel", "Setting", "Pswd", ""))
         ' Always returns True, so GetSysInfo always goes on to the database load.
         GetReg = ii
     End Function
