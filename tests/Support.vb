@@ -79,6 +79,31 @@ Public Module Support
         Return main
     End Function
 
+    ''' <summary>Lets the forms' timers run until a condition holds (10 s at most).</summary>
+    Public Sub Pump(ByVal condition As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(10)
+        While Not condition()
+            If Now > until Then Throw New TimeoutException("condition not met")
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    ''' <summary>Picks a grid row as a click on its content does: the row is selected and the grid
+    ''' raises CellClick and CellContentClick.</summary>
+    Public Sub PickRow(ByVal grid As DataGridView, ByVal row As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(0)
+        grid.Rows(row).Selected = True
+        For Each raise As String In {"OnCellClick", "OnCellContentClick"}
+            GetType(DataGridView).GetMethod(raise, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, row)})
+        Next
+    End Sub
+
+    ''' <summary>The values of one grid column, top to bottom.</summary>
+    Public Function Column(ByVal grid As DataGridView, ByVal index As Integer) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(index).Value.ToString()).ToArray()
+    End Function
+
     ''' <summary>Runs the action while a timer on this thread answers each modal box it opens:
     ''' message boxes with Yes (or No), the input box with the given text, and a file dialog with
     ''' the given file name. Gives the texts of the boxes, in order.</summary>
@@ -93,9 +118,9 @@ Public Module Support
                     If text IsNot Nothing Then
                         seen.Add(CStr(text.GetValue(f)))
                         f.DialogResult = If(yes, DialogResult.Yes, DialogResult.No)
-                    ElseIf fileName IsNot Nothing AndAlso f.GetType().FullName.Contains("FileDialog") Then
+                    ElseIf TypeOf f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f) Is FileDialog Then
                         seen.Add(f.Text)
-                        CType(f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f), FileDialog).FileName = fileName
+                        CType(f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), FileDialog).FileName = fileName
                         f.DialogResult = DialogResult.OK
                     Else
                         seen.Add(String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))

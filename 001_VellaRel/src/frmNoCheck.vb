@@ -326,4 +326,7 @@ Public Class frmNoCheck
         MsgBox("删除成功。点击确定按钮刷新显示。")
         cmdQuery_Click(sender, e)
     End Sub
+    Private Sub cmdQuit_Click(sender As System.Object, e As System.EventArgs) Handles cmdQuit.Click
+        Me.Dispose()
+    End Sub
 End Class

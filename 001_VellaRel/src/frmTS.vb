@@ -289,7 +289,7 @@ Public Class frmTS
         cmdQuery_Click(sender, e)
     End Sub
 
-    Private Sub dgvData_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvData_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvData.CellContentClick
         If dgvData.RowCount = 0 Then Exit Sub
         txtTime.Text = dgvData.SelectedRows(0).Cells(4).Value.ToString
     End Sub
