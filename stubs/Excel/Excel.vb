@@ -76,16 +76,16 @@ Namespace Microsoft.Office.Interop.Excel
         Friend Sub New(ByVal ws As IXLWorksheet)
             Sheet = ws
         End Sub
-        ''' <summary>Reads as the cell's range. A value set as text that starts with ' is kept as that
-        ''' text without the mark, as Excel does; other values are typed as Excel would read them.</summary>
+        ''' <summary>Reads as the cell's range. Text is set as text, without the leading ' that marks
+        ''' text in Excel; other values keep their type.</summary>
         Public Property Cells(ByVal row As Integer, ByVal col As Integer) As Object
             Get
                 Return New Range(Sheet.Cell(row, col).AsRange())
             End Get
             Set(ByVal value As Object)
                 Dim text As String = TryCast(value, String)
-                If text IsNot Nothing AndAlso text.StartsWith("'") Then
-                    Sheet.Cell(row, col).SetValue(text.Substring(1))
+                If text IsNot Nothing Then
+                    Sheet.Cell(row, col).SetValue(If(text.StartsWith("'"), text.Substring(1), text))
                 Else
                     Sheet.Cell(row, col).Value = value
                 End If
