@@ -33,6 +33,12 @@ Public Class HandsetTests
             Dim entry() As Object = Row("Select CarNo,InTime,OutTime,CardType,CardNo,ParkNo,HandNoIn From CarInOut")
             Assert.Equal(New Object() {"粤B123456", "2026-12-01 08:30", "N/A", "小客车", 266L, "东区", "01"}, entry)
             WaitFor(Function() CLng(Scalar("Select FreeParkNums From ParkInfo")) = 49)
+            ' A resent entry stores no second row and takes no second space.
+            h.Send(Handset.Body(0, cardNo:=&H10A))
+            h.Reply(18)
+            h.Heartbeat()
+            h.Reply(1)
+            Assert.Equal(New Object() {1L, 49L}, Sql("Select Count(*),(Select FreeParkNums From ParkInfo) From CarInOut")(0))
 
             ' A data packet from park 105 refreshes its handset's row.
             Sql("Update handstatus Set UpdateTime='2000-01-01 00:00:00'")
