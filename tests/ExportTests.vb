@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports ClosedXML.Excel
 Imports VellaRel
 
@@ -34,21 +33,20 @@ Public Class ExportTests
         Dim shown As New List(Of String())
         Using f As Form = CType(Activator.CreateInstance(GetType(frmMain).Assembly.GetType("VellaRel." & form, True, True)), Form)
             f.Show()
-            Dim find = Function(name As String) f.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
-            Dim fillButton = CType(find(fill), Button)
+            Dim fillButton = CType(Member(f, fill), Button)
             If TypeOf fillButton.Parent.Parent Is TabPage Then CType(fillButton.Parent.Parent.Parent, TabControl).SelectedTab = CType(fillButton.Parent.Parent, TabPage)
             fillButton.PerformClick()
-            If TypeOf find(view) Is DataGridView Then
-                For Each r As DataGridViewRow In CType(find(view), DataGridView).Rows
+            If TypeOf Member(f, view) Is DataGridView Then
+                For Each r As DataGridViewRow In CType(Member(f, view), DataGridView).Rows
                     shown.Add({(r.Index + 1).ToString()}.Concat(r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) c.Value.ToString())).ToArray())
                 Next
             Else
-                For Each item As ListViewItem In CType(find(view), ListView).Items
+                For Each item As ListViewItem In CType(Member(f, view), ListView).Items
                     shown.Add(item.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray())
                 Next
             End If
             Assert.NotEmpty(shown)
-            Dim seen = Answering(Sub() CType(find(export), Button).PerformClick(), fileName:=file)
+            Dim seen = Answering(Sub() CType(Member(f, export), Button).PerformClick(), fileName:=file)
             Assert.StartsWith("数据导出到EXCEL成功！", seen.Last())
         End Using
         Using book As New XLWorkbook(file)

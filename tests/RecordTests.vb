@@ -195,21 +195,20 @@ Public Class RecordTests
         Dim table As String = insert.Split(" "c)(2)
         Using f As Form = CType(Activator.CreateInstance(GetType(frmMain).Assembly.GetType("VellaRel." & form)), Form)
             f.Show()
-            Dim find = Function(name As String) f.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
-            Dim grid = CType(find("dgvData"), DataGridView)
-            CType(find("cmbPark"), ComboBox).Text = "东区"
-            Assert.Equal({"全部", "01", "02"}, CType(find("cmbHand"), ComboBox).Items.Cast(Of String)().ToArray())
-            CType(find("cmbHand"), ComboBox).Text = "01"
-            CType(find("cmdQuery"), Button).PerformClick()
+            Dim grid = CType(Member(f, "dgvData"), DataGridView)
+            CType(Member(f, "cmbPark"), ComboBox).Text = "东区"
+            Assert.Equal({"全部", "01", "02"}, CType(Member(f, "cmbHand"), ComboBox).Items.Cast(Of String)().ToArray())
+            CType(Member(f, "cmbHand"), ComboBox).Text = "01"
+            CType(Member(f, "cmdQuery"), Button).PerformClick()
             Assert.Equal({"01", "01"}, Column(grid, 1))
-            Assert.Equal("2 条", CType(find("lblNums"), ToolStripStatusLabel).Text)
+            Assert.Equal("2 条", CType(Member(f, "lblNums"), ToolStripStatusLabel).Text)
             PickRow(grid, 0)
             Assert.NotNull(grid.ContextMenuStrip)
             Answering(Sub() grid.ContextMenuStrip.Items("tsDelOne").PerformClick())
             Assert.Equal(0L, Scalar("Select Count(*) From " & table & " Where HandNo='01' And ParkNo='东区' And " & If(form = "frmTS", "ClsDateTime", "QueryTime") & "='2026-12-03 08:00:00'"))
             Assert.Equal(1, grid.RowCount)
             Answering(Sub() grid.ContextMenuStrip.Items("tsDelAll").PerformClick())
-            CType(find("cmdQuit"), Button).PerformClick()
+            CType(Member(f, "cmdQuit"), Button).PerformClick()
             Assert.True(f.IsDisposed)
         End Using
         Assert.Equal(leftAfterDeleteAll, Scalar("Select Count(*) From " & table))

@@ -99,6 +99,12 @@ Public Module Support
         Next
     End Sub
 
+    ''' <summary>A form's control or menu item by its designer name, for the forms that a test
+    ''' takes by name.</summary>
+    Public Function Member(ByVal form As Form, ByVal name As String) As Object
+        Return form.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form)
+    End Function
+
     ''' <summary>The values of one grid column, top to bottom.</summary>
     Public Function Column(ByVal grid As DataGridView, ByVal index As Integer) As String()
         Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(index).Value.ToString()).ToArray()
