@@ -111,9 +111,9 @@ Public Module Support
     End Function
 
     ''' <summary>Runs the action while a timer on this thread answers each modal box it opens:
-    ''' message boxes with Yes (or No), the input box with the given text, and a file dialog with
-    ''' the given file name. Gives the texts of the boxes, in order.</summary>
-    Public Function Answering(ByVal action As Action, Optional ByVal input As String = "", Optional ByVal yes As Boolean = True, Optional ByVal fileName As String = Nothing) As List(Of String)
+    ''' message boxes with Yes, the input box with the given text, and a file dialog with the given
+    ''' file name. Gives the texts of the boxes, in order.</summary>
+    Public Function Answering(ByVal action As Action, Optional ByVal input As String = "", Optional ByVal fileName As String = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick,
@@ -121,12 +121,13 @@ Public Module Support
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                     If Not f.Modal OrElse f.IsDisposed Then Continue For
                     Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                    Dim dialog = TryCast(f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f), FileDialog)
                     If text IsNot Nothing Then
                         seen.Add(CStr(text.GetValue(f)))
-                        f.DialogResult = If(yes, DialogResult.Yes, DialogResult.No)
-                    ElseIf TypeOf f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f) Is FileDialog Then
+                        f.DialogResult = DialogResult.Yes
+                    ElseIf dialog IsNot Nothing Then
                         seen.Add(f.Text)
-                        CType(f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), FileDialog).FileName = fileName
+                        dialog.FileName = fileName
                         f.DialogResult = DialogResult.OK
                     Else
                         seen.Add(String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))

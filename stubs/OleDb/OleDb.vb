@@ -61,11 +61,6 @@ Namespace Global.System.Data.OleDb
                 Return list(index)
             End Get
         End Property
-        Friend ReadOnly Property Count As Integer
-            Get
-                Return list.Count
-            End Get
-        End Property
     End Class
 
     Friend Class OleDbCommand
