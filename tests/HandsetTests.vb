@@ -12,14 +12,14 @@ Public Class HandsetTests
     <Fact>
     Public Sub GreetingHeartbeatAndDisconnectSetTheHandsetsState()
         NewDatabase(Park105)
-        Using h As New Handset("10501", 3)
-            Assert.Equal(3L, Scalar("Select ConnNo From handstatus Where HandNo='10501'"))
+        Using h As New Handset("00701", 3)
+            Assert.Equal(3L, Scalar("Select ConnNo From handstatus Where HandNo='00701'"))
             Sql("Update handstatus Set UpdateTime='2000-01-01 00:00:00'")
             h.Heartbeat()
             Assert.Equal(New Byte() {66}, h.Reply(1))
             WaitFor(Function() CStr(Scalar("Select UpdateTime From handstatus")) <> "2000-01-01 00:00:00")
         End Using
-        WaitFor(Function() Not CBool(Scalar("Select Status From handstatus Where HandNo='10501'")))
+        WaitFor(Function() Not CBool(Scalar("Select Status From handstatus Where HandNo='00701'")))
     End Sub
 
     <Fact>
@@ -98,6 +98,11 @@ Public Class HandsetTests
             h.Reply(18)
             Assert.Equal(New Object() {512.25, 261L, 9L, "2026-12-01 08:30", "2026-12-01 10:45"}, Row("Select AllMoney,SFNums,SKNums,StartTime,StopTime From ManCls"))
             Assert.Contains("总收费笔数：261", strBackInfo)
+            Assert.EndsWith("信息已经清空。", strBackInfo)
+            Using f As New frmHandStatus
+                f.GetMoreInfo(strBackInfo)
+                Assert.Equal("512.25元。", f.tsMoney.Text)
+            End Using
         End Using
     End Sub
 
@@ -160,11 +165,11 @@ Public Class HandsetTests
     <Fact>
     Public Sub StatusTimerSetsASilentHandsetOffline()
         NewDatabase(Park105,
-                    "Insert Into handstatus (HandNo,Status,ConnNo,UpdateTime) Values ('10502',1,3,'" & Now.AddSeconds(-300).ToString & "')",
+                    "Insert Into handstatus (HandNo,Status,ConnNo,UpdateTime) Values ('00702',1,3,'" & Now.AddSeconds(-300).ToString & "')",
                     "Insert Into handstatus (HandNo,Status,ConnNo,UpdateTime) Values ('10503',1,4,'" & Now.ToString & "')")
         RunMainUntilClosed()
-        Assert.False(CBool(Scalar("Select Status From handstatus Where HandNo='10502'")))
+        Assert.False(CBool(Scalar("Select Status From handstatus Where HandNo='00702'")))
         Assert.True(CBool(Scalar("Select Status From handstatus Where HandNo='10503'")))
-        Assert.Equal(New Object() {0L, "105", "02 "}, Row("Select MsgType,ParkNo,HandNo From SysMsg"))
+        Assert.Equal(New Object() {0L, "007", "02 "}, Row("Select MsgType,ParkNo,HandNo From SysMsg"))
     End Sub
 End Class

@@ -144,13 +144,13 @@ Public Class RecordTests
     <Fact>
     Public Sub HandStatusListsDevicesSendsCommandsAndClearsOffline()
         NewDatabase(Parks, "Insert Into handstatus (HandNo,Status,ConnNo,UpdateTime) Values ('00702',0,5,'2026-12-01 08:00:00')")
-        Using h As New Handset("10501", 2), f As New frmHandStatus
+        Using h As New Handset("00701", 2), f As New frmHandStatus
             f.Show()
             Pump(Function() f.lvHandList.Items.Count = 2)
             Dim rows = f.lvHandList.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join(" ", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Skip(1).Take(4).Select(Function(s) s.Text))).ToArray()
-            Assert.Equal({"007 02 北区 离线", "105 01 东区 在线"}, rows)
-            f.lvHandList.Items(1).Selected = True
-            Assert.Equal("10501", f.txtHandID.Text)
+            Assert.Equal({"007 01 北区 在线", "007 02 北区 离线"}, rows)
+            f.lvHandList.Items(0).Selected = True
+            Assert.Equal("00701", f.txtHandID.Text)
             Assert.True(f.cmdSend.Enabled)
             f.opt34H.Checked = True
             f.cmdSend.PerformClick()
@@ -161,7 +161,7 @@ Public Class RecordTests
             f.cmdDel.PerformClick()
             Pump(Function() f.lvHandList.Items.Count = 1)
         End Using
-        Assert.Equal(New Object() {"10501"}, Sql("Select HandNo From handstatus").Single())
+        Assert.Equal(New Object() {"00701"}, Sql("Select HandNo From handstatus").Single())
     End Sub
 
     <Fact>

@@ -24,7 +24,7 @@ Public Class frmHandStatus
         Comm1 = New OleDbCommand()
         '再得到连接号
         Comm1.Connection = adoConn1
-        Comm1.CommandText = "select connno from handstatus where HandNo='" & Val(txtHandID.Text) & "'"
+        Comm1.CommandText = "select connno from handstatus where HandNo='" & txtHandID.Text & "'"
         rs1 = Comm1.ExecuteReader
         rs1.Read()
         connno = CInt(rs1(0))
@@ -229,11 +229,10 @@ Public Class frmHandStatus
         tsTime2.Text = Mid(strin, InStr(strin, "末笔数据时间") + 7, InStr(strin, Chr(13)) - 8)
         strin = Mid(strin, InStr(strin, Chr(10)) + 1)
 
-        ' Three lines are skipped before the total amount line.
+        ' Two lines are skipped before the total amount line, whose value runs to CR or the end.
         strin = Mid(strin, InStr(strin, Chr(10)) + 1)
         strin = Mid(strin, InStr(strin, Chr(10)) + 1)
-        strin = Mid(strin, InStr(strin, Chr(10)) + 1)
-        tsMoney.Text = Mid(strin, InStr(strin, "总收费金额") + 6)
+        tsMoney.Text = Mid(Split(strin, vbCr)(0), InStr(strin, "总收费金额") + 6)
         Exit Function
 tagError:
         Err.Clear()

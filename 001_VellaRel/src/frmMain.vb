@@ -399,7 +399,7 @@ myExt:
         Dim cmdState As New OleDbCommand
         Dim rdState As OleDbDataReader
         Dim intConnNO As Integer
-        Dim intHandNo As Integer
+        Dim intHandNo As String
         Dim d1 As New System.Windows.Forms.DateTimePicker
         Dim d2 As New System.Windows.Forms.DateTimePicker
         Dim MSpan As TimeSpan

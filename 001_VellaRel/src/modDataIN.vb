@@ -130,7 +130,7 @@ Module modDataIN
                     MsConn.Close()
                     MsConn.Open()
                 End If
-                cmdTest.CommandText = "Update handstatus set Status=True,UpdateTime='" & Now.ToString & "' where handno='" & Val(strGetHandNo) & "'"
+                cmdTest.CommandText = "Update handstatus set Status=True,UpdateTime='" & Now.ToString & "' where handno='" & strGetHandNo & "'"
                 cmdTest.ExecuteNonQuery()
                 MsConn.Close()
                 If SysInfo.IsShowInfo And SysInfo.Show_Net Then
@@ -268,7 +268,7 @@ GOOUT:
 
         cmdTest = New OleDbCommand()
         cmdTest.Connection = MsConn
-        cmdTest.CommandText = "update handstatus set Status=0  where handno='" + CStr(Val(strGetHandNo)) & "'"
+        cmdTest.CommandText = "update handstatus set Status=0  where handno='" + strGetHandNo & "'"
         cmdTest.ExecuteNonQuery()
         MsConn.Close()
         If SysInfo.IsShowInfo And SysInfo.Sound_Conn Then
@@ -855,6 +855,8 @@ GOOUT:
             intSFs = Val("&H" & Hex(str35Data(3)) & Right("0" & Hex(str35Data(4)), 2))
             intSK = Val("&H" & Hex(str35Data(5)) & Right("0" & Hex(str35Data(6)), 2))
             '数据整理完成
+            '重新的生成反馈的信息
+            strBackInfo = "车场名称：" & strParkNo & vbNewLine & "手持机：" & strShoudongPS & vbNewLine & "首笔数据时间：" & strIntime & vbNewLine & "末笔数据时间：" & strOuttime & vbNewLine & "总收费笔数：" & intSFs & vbNewLine & "总刷卡次数：" & intSK & vbNewLine & "总收费金额：" & dbPayMoney & "元。"
             If intINOutType = 13 Then
                 '数据库部分
                 cmdTest.CommandText = "Insert Into ManCLs (ClsDateTime,AllMoney,SFNums,SKNums,StartTime,StopTime,ParkNo,HandNo) Values ('" & Now.ToString & "'," & dbPayMoney & "," & intSFs & "," & intSK & ",'" & strIntime & "','" & strOuttime & "',?,'" & strHandNo & "')"
@@ -864,8 +866,6 @@ GOOUT:
                 '生成返回的信息
                 strBackInfo = strBackInfo & vbNewLine & vbNewLine & "信息已经清空。"
             End If
-            '重新的生成反馈的信息
-            strBackInfo = "车场名称：" & strParkNo & vbNewLine & "手持机：" & strShoudongPS & vbNewLine & "首笔数据时间：" & strIntime & vbNewLine & "末笔数据时间：" & strOuttime & vbNewLine & "总收费笔数：" & intSFs & vbNewLine & "总刷卡次数：" & intSK & vbNewLine & "总收费金额：" & dbPayMoney & "元。"
 
 
         End If
