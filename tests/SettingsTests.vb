@@ -43,6 +43,20 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub LoginInADialogEnablesTheWindowBehindIt()
+        NewDatabase()
+        Using behind As New Form, f As New frmUser
+            behind.Show()
+            AddHandler f.Shown, Sub() f.BeginInvoke(New MethodInvoker(Sub()
+                                                                      f.txtPswd.Text = strPswd
+                                                                      f.cmdLogin.PerformClick()
+                                                                  End Sub))
+            Answering(Sub() f.ShowDialog())
+            Assert.True(behind.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SetupSavesOnlyWhenLoggedIn()
         NewDatabase()
         Using f As New frmSetup
@@ -97,12 +111,31 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub FreeSpacesShowOneBoxPerParkAndTheTotal()
-        NewDatabase(Park007, "Insert Into ParkInfo Values ('105','东区',50,5)")
-        Using f As New frmPNums
-            f.Show()
-            Assert.Equal({"0045", "040", "005"}, f.Controls.OfType(Of Label)().Select(Function(l) l.Text).ToArray())
-            Assert.Equal({"总可用车位", "北区可用车位", "东区可用车位"}, f.Controls.OfType(Of GroupBox)().Select(Function(g) g.Text).ToArray())
-        End Using
+        NewDatabase(Park007)
+        isAdmin = True
+        For Each park As String() In {New String() {"东区", "105", "5"}, New String() {"西区", "106", "1"}}
+            Using f As New frmINI
+                f.Show()
+                f.txtParkName.Text = park(0)
+                f.txtParkID.Text = park(1)
+                f.txtParkNums.Text = "50"
+                f.txtFreeNums.Text = park(2)
+                f.txtQYName.Text = "某停车公司"
+                Answering(Sub()
+                              f.cmdAdd.PerformClick()
+                              f.cmdSet.PerformClick()
+                          End Sub)
+            End Using
+        Next
+        Dim labels() As String = Nothing, boxes() As String = Nothing
+        RunMainUntilClosed(Sub(main)
+                               Member(main, "tLeft").PerformClick()
+                               Dim f As frmPNums = VellaRel.My.MyProject.Forms.frmPNums
+                               labels = f.Controls.OfType(Of Label)().Select(Function(l) l.Text).ToArray()
+                               boxes = f.Controls.OfType(Of GroupBox)().Select(Function(g) g.Text).ToArray()
+                           End Sub)
+        Assert.Equal({"0046", "040", "005", "001"}, labels)
+        Assert.Equal({"总可用车位", "北区可用车位", "东区可用车位", "西区可用车位"}, boxes)
     End Sub
 
     <Fact>

@@ -110,9 +110,9 @@ Public Module Support
         Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(index).Value.ToString()).ToArray()
     End Function
 
-    ''' <summary>Runs the action while a timer on this thread answers each modal box it opens:
-    ''' message boxes with Yes, the input box with the given text, and a file dialog with the given
-    ''' file name. Gives the texts of the boxes, in order.</summary>
+    ''' <summary>Runs the action while a timer on this thread answers each modal box it opens (not
+    ''' the program's own dialogs): message boxes with Yes, the input box with the given text, and a
+    ''' file dialog with the given file name. Gives the texts of the boxes, in order.</summary>
     Public Function Answering(ByVal action As Action, Optional ByVal input As String = "", Optional ByVal fileName As String = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim timer As New Timer With {.Interval = 50}
@@ -129,7 +129,7 @@ Public Module Support
                         seen.Add(f.Text)
                         dialog.FileName = fileName
                         f.DialogResult = DialogResult.OK
-                    Else
+                    ElseIf f.GetType().Assembly IsNot GetType(VellaRel.frmMain).Assembly Then
                         seen.Add(String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
                         For Each t As TextBox In f.Controls.OfType(Of TextBox)()
                             t.Text = input

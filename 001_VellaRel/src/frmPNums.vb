@@ -2,8 +2,8 @@ Option Explicit On
 Public Class frmPNums
     Public isOpen As Boolean = False         '标记窗体是否关闭
     ''' <summary>
-    ''' Sized when the form is constructed, before Load calls GetSysInfo. Index 0 holds the total
-    ''' and 1 to intParkNums hold one lot each.
+    ''' Sized again in Load after its GetSysInfo. Index 0 holds the total and 1 to intParkNums
+    ''' hold one lot each.
     ''' </summary>
     Private x(SysInfo.intParkNums) As Label  '标签用于显示剩余的车位数
     Private Sub frmPNums_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -14,6 +14,7 @@ Public Class frmPNums
         isOpen = True
         intFreeNums = 0
         GetSysInfo()          '调用系统信息
+        ReDim x(SysInfo.intParkNums)
         For i = 1 To SysInfo.intParkNums
             intFreeNums += SysInfo.intParkFreeNums(i) '计算剩余的总车位数
         Next i

@@ -85,10 +85,12 @@ Public Class frmSetup
         If Not SaveSysInfo() Then
             GetSysInfo()
             MsgBox("无法保存系统参数，点击确定退出程序。")
+            Me.Close()
             Me.Dispose()
         Else
             GetSysInfo()
             MsgBox("参数设置成功。")
+            Me.Close()
             Me.Dispose()
         End If
 
@@ -166,6 +168,7 @@ handle:
     End Function
 
     Private Sub cmdCls_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCls.Click
+        Me.Close()
         Me.Dispose()
     End Sub
 

@@ -16,10 +16,11 @@ Public Class frmUser
             MsgBox("密码错误！")
             txtPswd.Focus()
         Else
-            ' A correct password only sets isAdmin, and the form is then disposed without setting
-            ' a DialogResult.
+            ' A correct password only sets isAdmin, and the form is then closed and disposed without
+            ' setting a DialogResult.
             isAdmin = True
             MsgBox("登陆成功。")
+            Me.Close()
             Me.Dispose()
         End If
     End Sub
