@@ -160,6 +160,25 @@ Public Class HandsetTests
         End Using
         Assert.Equal(count - 1, CLng(Scalar("Select Count(*) From SysMsg")))
         Assert.Equal(0L, Scalar("Select Count(*) From SysMsg Where ID=" & oldest))
+
+        ' A row with empty columns is shown and deleted too, and does not hold back the rest.
+        Sql("Delete From SysMsg")
+        Sql("Insert Into SysMsg (MsgTime,MsgType) Values ('2026-12-01 08:00:00',0)")
+        Using pop As New SysDataInfo.frmDataInfo
+            pop.Show()
+            Assert.Equal("设备：- 发送联网信息。", pop.lblMore.Text)
+        End Using
+        Assert.Equal(0L, Scalar("Select Count(*) From SysMsg"))
+
+        ' The message window lists the newest messages of the count chosen.
+        For i As Integer = 1 To 60
+            Sql("Insert Into SysMsg (MsgTime,MsgType,MsgInfo) Values ('2026-12-01 08:00:00',2,'" & i & "')")
+        Next
+        Using f As New frmMsg
+            f.Show()
+            Pump(Function() f.lvMsg.Items.Count = 50)
+            Assert.Equal({"60", "11"}, {f.lvMsg.Items(0).SubItems(3).Text, f.lvMsg.Items(49).SubItems(3).Text})
+        End Using
     End Sub
 
     <Fact>

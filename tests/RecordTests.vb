@@ -64,16 +64,35 @@ Public Class RecordTests
             Assert.Same(f.Cmenu, f.dgvDuty.ContextMenuStrip)
             Assert.Equal(2, Answering(Sub() f.tsDelOne.PerformClick()).Count)
             Assert.Equal({"粤B123456", "京A000001"}, Column(f.dgvDuty, 0))
+            ' Delete-all takes the rows the query shows: 临时卡 is neither named card, and a handset
+            ' is matched in the query's column (here the entry one).
+            Sql("Insert Into CarInOut (CarNo,InTime,OutTime,CardType,ParkNo,HandNoIn,HandNoOut) Values ('粤B000001','2026-12-03 08:00','2026-12-03 09:00','充值卡','东区','02','03')")
+            Dim deleteAllShown = Function()
+                                     f.cmdQuery.PerformClick()
+                                     PickRow(f.dgvDuty, 0)
+                                     Answering(Sub() f.tsDelAll.PerformClick())
+                                     Return String.Join(" ", Sql("Select CarNo From CarInOut Order By ID").Select(Function(r) r(0)))
+                                 End Function
+            f.cmbCardType.Text = "临时卡"
+            Assert.Equal("京A000001 粤B000001", deleteAllShown())
+            f.cmbCardType.Text = "全部"
             f.cmbPark.Text = "东区"
-            f.cmdQuery.PerformClick()
-            PickRow(f.dgvDuty, 0)
-            Answering(Sub() f.tsDelAll.PerformClick())
+            f.cmbHand.Text = "03"
+            Assert.Equal("粤B000001", deleteAllShown())
+            f.cmbHand.Text = "全部"
+            deleteAllShown()
         End Using
         Assert.Equal(0L, Scalar("Select Count(*) From CarInOut"))
     End Sub
 
     <Fact>
     Public Sub DutyCardsQueryByCardAndDateAndDelete()
+        NewDatabase()
+        IO.File.Delete(DbFile)
+        Using f As New frmDutyInOut
+            Assert.Equal({"无法打开数据库文件，请联系系统管理员"}, Answering(Sub() f.Show()))
+            Assert.True(f.IsDisposed)
+        End Using
         NewDatabase("Insert Into DutyInOut (DutyCardNo,DutyInTime,DutyOutTime,ParkNo,HandNo) Values (9,'2026-12-01 08:00','2026-12-01 18:00','东区','01'),(9,'2026-11-01 08:00','2026-11-01 18:00','东区','01'),(5,'2026-12-02 08:00','N/A','北区','02')")
         isAdmin = True
         Using f As New frmDutyInOut
@@ -149,6 +168,9 @@ Public Class RecordTests
             Pump(Function() f.lvHandList.Items.Count = 2)
             Dim rows = f.lvHandList.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join(" ", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Skip(1).Take(4).Select(Function(s) s.Text))).ToArray()
             Assert.Equal({"007 01 北区 在线", "007 02 北区 离线"}, rows)
+            ' A handset that takes another's place, leaving the count alone, is listed too.
+            Sql("Update handstatus Set HandNo='00703' Where HandNo='00702'")
+            Pump(Function() f.lvHandList.Items.Count = 2 AndAlso f.lvHandList.Items(1).SubItems(2).Text = "03")
             f.lvHandList.Items(0).Selected = True
             Assert.Equal("00701", f.txtHandID.Text)
             Assert.True(f.cmdSend.Enabled)
@@ -183,13 +205,13 @@ Public Class RecordTests
     End Sub
 
     ''' <summary>frmNoCheck, frmQueryCarTime, frmQueryMoney and frmTS: park, then its handsets, query,
-    ''' delete the picked row, delete all of the park and handset picked (frmTS: all rows), quit.</summary>
+    ''' delete the picked row, delete all of the park and handset picked, quit.</summary>
     <Theory>
-    <InlineData("frmNoCheck", "Insert Into NoCheck (ParkNo,HandNo,QueryTime,Nums) Values ", "'{0}','{1}','{2}',3", 2)>
-    <InlineData("frmQueryCarTime", "Insert Into QueryCarTime (ParkNo,HandNo,QueryTime,CarNo,DataType,QGetTime) Values ", "'{0}','{1}','{2}','粤B123456','出车','{2}'", 2)>
-    <InlineData("frmQueryMoney", "Insert Into QueryMoney (ParkNo,HandNo,QueryTime,PMoney,PNums,QTime1,QTime2) Values ", "'{0}','{1}','{2}',10,2,'{2}','{2}'", 2)>
-    <InlineData("frmTS", "Insert Into ManCls (ParkNo,HandNo,ClsDateTime,StartTime,StopTime,AllMoney,SFNums,SKNums) Values ", "'{0}','{1}','{2}','{2}','{2}',10,2,3", 0)>
-    Public Sub HandsetLogsQueryAndDelete(ByVal form As String, ByVal insert As String, ByVal values As String, ByVal leftAfterDeleteAll As Long)
+    <InlineData("frmNoCheck", "Insert Into NoCheck (ParkNo,HandNo,QueryTime,Nums) Values ", "'{0}','{1}','{2}',3")>
+    <InlineData("frmQueryCarTime", "Insert Into QueryCarTime (ParkNo,HandNo,QueryTime,CarNo,DataType,QGetTime) Values ", "'{0}','{1}','{2}','粤B123456','出车','{2}'")>
+    <InlineData("frmQueryMoney", "Insert Into QueryMoney (ParkNo,HandNo,QueryTime,PMoney,PNums,QTime1,QTime2) Values ", "'{0}','{1}','{2}',10,2,'{2}','{2}'")>
+    <InlineData("frmTS", "Insert Into ManCls (ParkNo,HandNo,ClsDateTime,StartTime,StopTime,AllMoney,SFNums,SKNums) Values ", "'{0}','{1}','{2}','{2}','{2}',10,2,3")>
+    Public Sub HandsetLogsQueryAndDelete(ByVal form As String, ByVal insert As String, ByVal values As String)
         Dim rows = {Tuple.Create("东区", "01", "2026-12-01 08:00:00"), Tuple.Create("东区", "02", "2026-12-02 08:00:00"), Tuple.Create("东区", "01", "2026-12-03 08:00:00"), Tuple.Create("北区", "01", "2026-12-04 08:00:00")}
         NewDatabase(Parks, insert & String.Join(",", rows.Select(Function(r) "(" & String.Format(values, r.Item1, r.Item2, r.Item3) & ")")))
         Dim table As String = insert.Split(" "c)(2)
@@ -201,6 +223,11 @@ Public Class RecordTests
             CType(Member(f, "cmbHand"), ComboBox).Text = "01"
             CType(Member(f, "cmdQuery"), Button).PerformClick()
             Assert.Equal({"01", "01"}, Column(grid, 1))
+            ' A date range takes in the whole of its last day.
+            CType(Member(f, "optOneTime"), RadioButton).Checked = True
+            CType(Member(f, "dtp1"), DateTimePicker).Value = #12/1/2026#
+            CType(Member(f, "dtp2"), DateTimePicker).Value = #12/3/2026#
+            CType(Member(f, "cmdQuery"), Button).PerformClick()
             Assert.Equal("2 条", CType(Member(f, "lblNums"), ToolStripStatusLabel).Text)
             PickRow(grid, 0)
             Assert.NotNull(grid.ContextMenuStrip)
@@ -211,6 +238,6 @@ Public Class RecordTests
             CType(Member(f, "cmdQuit"), Button).PerformClick()
             Assert.True(f.IsDisposed)
         End Using
-        Assert.Equal(leftAfterDeleteAll, Scalar("Select Count(*) From " & table))
+        Assert.Equal(2L, Scalar("Select Count(*) From " & table))
     End Sub
 End Class

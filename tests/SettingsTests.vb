@@ -107,6 +107,16 @@ Public Class SettingsTests
         Assert.Equal("某停车公司", SysInfo.QYName)
         Assert.Equal(1, SysInfo.intParkNums)
         Assert.Equal("105", SysInfo.ParkID(1))
+
+        ' A save whose insert fails keeps the parks saved before.
+        Sql("Create Trigger Refused Before Insert On ParkInfo Begin Select Raise(Abort,'locked'); End")
+        Using f As New frmINI
+            f.Show()
+            f.txtQYName.Text = "另一公司"
+            Assert.Equal({"无法保存系统参数，点击确定退出程序。"}, Answering(Sub() f.cmdSet.PerformClick()))
+        End Using
+        Assert.Equal(New Object() {"105", "东区", 50L, 5L}, Sql("Select * From ParkInfo").Single())
+        Assert.Equal("某停车公司", SysInfo.QYName)
     End Sub
 
     <Fact>

@@ -17,10 +17,14 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub GetSysInfoFailsWithoutTheDatabase()
+    Public Sub StartStopsWithoutTheDatabase()
         NewDatabase()
         IO.File.Delete(DbFile)
         Assert.False(GetSysInfo())
+        Dim main As New frmMain
+        Assert.Equal("系统初始化文件丢失，无法启动。", Answering(Sub() main.Show()).Last())
+        Pump(Function() main.IsDisposed)
+        modDataIN.isThreadOut = False
     End Sub
 
     <Fact>

@@ -87,8 +87,8 @@ Public Class frmCarInOut
             End If
         End If
 
-        ' From here on, any failure jumps to ErrHandle, which closes the connection and returns
-        ' with no message. The counters stay at their cleared values and export stays disabled.
+        ' From here on, any failure jumps to ErrHandle, which closes the connection and shows the
+        ' error. The counters stay at their cleared values and export stays disabled.
         On Error GoTo ErrHandle
         Dim dtp1y, dtp2y As New DateTimePicker
         Dim maxTSy As TimeSpan
@@ -268,6 +268,7 @@ Public Class frmCarInOut
         Exit Sub
 ErrHandle:
         If OneConnection.State <> ConnectionState.Closed Then OneConnection.Close()
+        MsgBox("查询出错：" & Err.Description)
         Err.Clear()
     End Sub
 
@@ -504,9 +505,17 @@ ErrHandle:
         OneCommand.Connection = OneConnection
         OneCommand.CommandText = "Delete From CarInOut"
         '==========================
+        ' The card type filter follows the query: 临时卡 with a vehicle type matches that type, and
+        ' 临时卡 alone matches every record of neither named card type.
         If Me.cmbCardType.Text <> "全部" Then
-            OneCommand.CommandText &= " Where (CardType=?)"
-            OneCommand.Parameters.AddWithValue("?", cmbCardType.Text)
+            If Me.cmbCardType.Text = "临时卡" And Me.cmbCarType.Text = "全部" Then
+                OneCommand.CommandText &= " Where (CardType<>? And cardType <>?)"
+                OneCommand.Parameters.AddWithValue("?", SysInfo.strAA)
+                OneCommand.Parameters.AddWithValue("?", SysInfo.strBD)
+            Else
+                OneCommand.CommandText &= " Where (CardType=?)"
+                OneCommand.Parameters.AddWithValue("?", IIf(Me.cmbCardType.Text = "临时卡", cmbCarType.Text, cmbCardType.Text))
+            End If
         End If
 
         '==============================
@@ -556,15 +565,15 @@ ErrHandle:
 
         If Me.cmbPark.Text <> "全部" Then
             If Me.cmbHand.Text <> "全部" Then
+                ' The terminal is matched in the column that the query uses: the entry terminal
+                ' for the entry and only-in views, and the exit terminal otherwise.
+                Dim strHandColumn As String = IIf(Me.optOnlyIn.Checked Or Me.chkOnlyIn.Checked, "HandNoIn", "HandNoOut")
                 If InStr(OneCommand.CommandText, "Where") = 0 Then
-                    ' The terminal filter here matches either the entry or the exit terminal, so
-                    ' the same value is bound twice.
-                    OneCommand.CommandText = OneCommand.CommandText & " Where (ParkNo=?) And (HandNoIn=? Or HandNoOut=?)"
+                    OneCommand.CommandText = OneCommand.CommandText & " Where (ParkNo=?) And (" & strHandColumn & "=?)"
                 Else
-                    OneCommand.CommandText = OneCommand.CommandText & " And (ParkNo=?) And (HandNoIn=? Or HandNoOut=?)"
+                    OneCommand.CommandText = OneCommand.CommandText & " And (ParkNo=?) And (" & strHandColumn & "=?)"
                 End If
                 OneCommand.Parameters.AddWithValue("?", cmbPark.Text)
-                OneCommand.Parameters.AddWithValue("?", cmbHand.Text)
                 OneCommand.Parameters.AddWithValue("?", cmbHand.Text)
             Else
                 If InStr(OneCommand.CommandText, "Where") = 0 Then

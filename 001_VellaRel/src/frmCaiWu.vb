@@ -29,6 +29,7 @@ Public Class frmCaiWu
         If GetFormIni() = False Then
             MsgBox("无法打开数据库文件，请联系系统管理员")
             Me.Dispose()
+            Exit Sub
         End If
         '初始时间
         dtp2.Value = Now()
@@ -40,6 +41,8 @@ Public Class frmCaiWu
     Public Function GetFormIni() As Boolean
         '读取配置，设置窗体属性
         Dim flag As Boolean = False
+        ' An error, such as a missing database file, closes the connection and returns False.
+        On Error GoTo Err_Handle
         '当前时间
         dtp2.Value = Now()
         dtp1.Value = dtp2.Value.AddMonths(-1)
@@ -60,6 +63,10 @@ Public Class frmCaiWu
         '关闭连接
         cn_CW.Close()
         flag = True
+        Return flag
+Err_Handle:
+        cn_CW.Close()
+        Err.Clear()
         Return flag
     End Function
 
@@ -97,8 +104,8 @@ Public Class frmCaiWu
                 Exit Sub
             End If
         End If
-        ' Any failure below jumps to Err_Handle, which closes the connection and clears the error
-        ' without a message. The export button then stays disabled.
+        ' Any failure below jumps to Err_Handle, which closes the connection and shows the error.
+        ' The export button then stays disabled.
         On Error GoTo Err_Handle
         '开始计时
         Dim A As New DateTimePicker
@@ -171,6 +178,7 @@ Err_Handle:
         If cn_CW.State <> ConnectionState.Closed Then
             cn_CW.Close()
         End If
+        MsgBox("查询出错：" & Err.Description)
         Err.Clear()
     End Sub
 
@@ -334,6 +342,7 @@ Err_Handle:
         If cn_CW.State <> ConnectionState.Closed Then
             cn_CW.Close()
         End If
+        MsgBox("统计出错：" & Err.Description)
         Err.Clear()
     End Sub
 

@@ -24,6 +24,8 @@ Public Class frmDutyInOut
 
     Public Function GetFormIni() As Boolean
         GetFormIni = False
+        ' An error, such as a missing database file, closes the connection and returns False.
+        On Error GoTo ExitHere
 
         ' The default range runs from one month ago to now.
         dtp2.Value = Now()                      '初始化截止时间为当前时间  初始化开始时间为1个月前
@@ -46,6 +48,10 @@ Public Class frmDutyInOut
         cn_Duty.Close()
 
         GetFormIni = True
+        Exit Function
+ExitHere:
+        cn_Duty.Close()
+        Err.Clear()
     End Function
 
 
@@ -85,8 +91,8 @@ Public Class frmDutyInOut
                 Exit Sub
             End If
         End If
-        ' Any error jumps to ExitHere, which closes the connection and clears the error without a
-        ' message. cmdExport stays disabled because it was disabled above.
+        ' Any error jumps to ExitHere, which closes the connection and shows the error.
+        ' cmdExport stays disabled because it was disabled above.
         On Error GoTo ExitHere
         cn_Duty.Open()                                                                    '根据用户指定的查询条件，确定查询语句
         ' cmd is a form-level field reused by every query, so old parameters are cleared first.
@@ -144,6 +150,7 @@ ExitHere:
         Else
             cn_Duty.Close()
         End If
+        MsgBox("查询出错：" & Err.Description)
         Err.Clear()
     End Sub
 

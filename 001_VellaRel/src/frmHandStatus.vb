@@ -105,6 +105,8 @@ Public Class frmHandStatus
         Dim strDB As String = Application.StartupPath()
         Dim i As Integer = 0
 
+        ' An error closes the reader and the connection before it is passed on.
+        On Error GoTo tagError
         adoConn = New OleDbConnection
         adoConn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDB & "\asdpark.mdb"
         adoConn.Open()
@@ -156,7 +158,13 @@ Public Class frmHandStatus
                 Comm.Parameters.Clear()
                 Comm.Parameters.AddWithValue("?", lvHandList.Items(i - 1).SubItems(1).Text & lvHandList.Items(i - 1).SubItems(2).Text)
                 rs = Comm.ExecuteReader
-                rs.Read()
+                If Not rs.Read() Then
+                    ' The row was replaced by another one, which left the count alone. An empty
+                    ' list is rebuilt on the next tick.
+                    rs.Close()
+                    lvHandList.Items.Clear()
+                    Exit For
+                End If
                 lvHandList.Items(i - 1).SubItems(4).Text = IIf(rs("Status") = True, "在线", "离线")
                 lvHandList.Items(i - 1).SubItems(5).Text = rs.Item(1)
                 lvHandList.Items(i - 1).BackColor = IIf(rs("Status") = True, Color.Aqua, Color.Yellow)
@@ -164,6 +172,11 @@ Public Class frmHandStatus
             Next
         End If
         adoConn.Close()
+        Exit Sub
+tagError:
+        If rs IsNot Nothing Then rs.Close()
+        adoConn.Close()
+        Throw Err.GetException()
     End Sub
 
 

@@ -61,13 +61,18 @@ Public Class frmINI
         On Error GoTo Err_EditDataInfomation
         Dim MyConnection As OleDb.OleDbConnection
         Dim MyCommand As OleDb.OleDbCommand
+        Dim MyTransaction As OleDb.OleDbTransaction
         Dim i As Integer = 0
 
         MyConnection = New OleDb.OleDbConnection
         MyCommand = New OleDb.OleDbCommand
         MyConnection.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & Application.StartupPath & "\\" & "asdpark.mdb"
         MyConnection.Open()
+        ' The whole save is one transaction: an error closes the connection before Commit, which
+        ' rolls it back and leaves the parks saved before.
+        MyTransaction = MyConnection.BeginTransaction()
         MyCommand.Connection = MyConnection
+        MyCommand.Transaction = MyTransaction
         ' The table is emptied and refilled from the list, so the list is the whole set of parks
         ' that gets saved.
         MyCommand.CommandText = "delete From Parkinfo"
@@ -92,9 +97,11 @@ Public Class frmINI
         MyCommand.Parameters.AddWithValue("@qyname", txtQYName.Text)
         MyCommand.ExecuteNonQuery()
 
+        MyTransaction.Commit()
         MyConnection.Close()
         Exit Function
 Err_EditDataInfomation:
+        MyConnection.Close()
         Err.Clear()
         Return False
     End Function
@@ -178,18 +185,15 @@ Err_EditDataInfomation:
         txtParkNums.Text = Int(Val(txtParkNums.Text))
         txtFreeNums.Text = Int(Val(txtFreeNums.Text))
 
-        ' The total compared here is the one in the textbox, which is filled from the row when it
-        ' is selected.
-        If Val(txtFreeNums.Text) > Val(txtParkNums.Text) Then
-            MsgBox("可用车位数，不能多于总车位数。", MsgBoxStyle.OkOnly)
-            Return
-        End If
-
         Dim i As Integer = 0
         For i = 1 To lvCC.Items.Count
             ' Only the name selects the park; the code and total in the textboxes are not stored
-            ' by this update.
+            ' by this update, so the free count is checked against that park's own total.
             If txtParkName.Text = lvCC.Items(i - 1).SubItems(1).Text Then
+                If Val(txtFreeNums.Text) > Val(lvCC.Items(i - 1).SubItems(3).Text) Then
+                    MsgBox("可用车位数，不能多于总车位数。", MsgBoxStyle.OkOnly)
+                    Return
+                End If
                 lvCC.Items(i - 1).SubItems(4).Text = txtFreeNums.Text
                 Return
             End If

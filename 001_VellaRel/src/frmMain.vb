@@ -82,9 +82,11 @@ Public Class frmMain
         Dim strPic As String
         strPic = Application.StartupPath
         '初始化系统设置
+        ' Without settings nothing more is started, and the form is disposed once Load has returned.
         If GetSysInfo() = False Then
             MsgBox("系统初始化文件丢失，无法启动。")
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Dispose))
+            Exit Sub
         End If
         ' These values are remembered because the COM thread is configured only here. tSetup
         ' compares against them to force a restart.
@@ -128,7 +130,7 @@ Public Class frmMain
         cn_State.Open()
 
         If isAdmin = True Then
-            tUser.Image = ImageList1.Images(1)
+            tUser.Image = ImageList1.Images(0)
         End If
         ' A missing or unreadable back.jpg leaves the plain background. This error mode stays in
         ' effect for the rest of Load.

@@ -23,6 +23,11 @@ Public Class frmMsg
         timRef.Enabled = True
     End Sub
 
+    Private Sub cmbNum_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbNum.TextChanged
+        ' A new count reloads the list on the next tick, even when no message has arrived.
+        intLastNums = -1
+    End Sub
+
     Private Sub timRef_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timRef.Tick
         If (optMan.Checked) Then Return
         If (cn_Msg.State <> ConnectionState.Open) Then
@@ -40,8 +45,8 @@ Public Class frmMsg
         End If
         dr = cmd.ExecuteReader
         dr.Read()
-        ' Reloads only when the row count for the current filter differs from the last count seen.
-        ' Because the count starts at 0, an empty table never triggers a load.
+        ' Reloads only when the row count for the current filter differs from the last count seen,
+        ' or after the display count changed.
         If (dr.Item(0) = intLastNums) Then
             dr.Close()
             Return
@@ -52,14 +57,15 @@ Public Class frmMsg
         ' Text that is not a number, or is zero or below, falls back to 50.
         If Not Integer.TryParse(cmbNum.Text, intTop) OrElse intTop <= 0 Then intTop = 50
 
+        ' The newest rows first, so the list holds the most recent messages.
         If Not (optAll.Checked) Then
             If (optData.Checked) Then
-                cmd.CommandText = "Select top " & intTop & " * From SysMsg where MsgType=2"
+                cmd.CommandText = "Select top " & intTop & " * From SysMsg where MsgType=2 order by ID desc"
             Else
-                cmd.CommandText = "Select top " & intTop & " * From SysMsg where MsgType=1"
+                cmd.CommandText = "Select top " & intTop & " * From SysMsg where MsgType=1 order by ID desc"
             End If
         Else
-            cmd.CommandText = "Select top " & intTop & " * From SysMsg"
+            cmd.CommandText = "Select top " & intTop & " * From SysMsg order by ID desc"
         End If
         ' The count reader must be closed before the command runs again, since the connection
         ' allows one open reader at a time.

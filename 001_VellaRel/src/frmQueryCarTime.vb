@@ -67,10 +67,10 @@ Public Class frmQueryCarTime
 
         If optAllTime.Checked = False Then
             Dim strTime1, strTime2 As String
-            ' Each bound is the picked day at 00:00:00, written as year-MM-dd with the month and
-            ' day zero-padded.
+            ' The range covers whole days, from the first day at 00:00:00 through the last day at
+            ' 23:59:59, written as year-MM-dd with the month and day zero-padded.
             strTime1 = dtp1.Value.Year & "-" & Format(dtp1.Value.Month, "00") & "-" & Format(dtp1.Value.Day, "00") & " 00:00:00"
-            strTime2 = dtp2.Value.Year & "-" & Format(dtp2.Value.Month, "00") & "-" & Format(dtp2.Value.Day, "00") & " 00:00:00"
+            strTime2 = dtp2.Value.Year & "-" & Format(dtp2.Value.Month, "00") & "-" & Format(dtp2.Value.Day, "00") & " 23:59:59"
 
             If InStr(sComm.CommandText, "Where") <> 0 Then
                 sComm.CommandText = sComm.CommandText & " And (QueryTime>='" & strTime1 & "' And QueryTime<='" & strTime2 & "')"

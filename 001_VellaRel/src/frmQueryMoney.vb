@@ -93,7 +93,7 @@ Public Class frmQueryMoney
             str1 = dtp1.Value.Year & "-" & Format(dtp1.Value.Month, "00") _
             & "-" & Format(dtp1.Value.Day, "00") & " " & "00:00:00"
             str2 = dtp2.Value.Year & "-" & Format(dtp2.Value.Month, "00") _
-            & "-" & Format(dtp2.Value.Day, "00") & " " & "00:00:00"
+            & "-" & Format(dtp2.Value.Day, "00") & " " & "23:59:59"
 
             If InStr(CMD.CommandText, "Where") <> 0 Then
                 CMD.CommandText = CMD.CommandText & " And (QueryTime>=?" _

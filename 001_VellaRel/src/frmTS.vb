@@ -76,8 +76,8 @@ Public Class frmTS
         End If
 
         If Not optAllTime.Checked Then
-            ' Builds "yyyy-MM-dd 00:00:00" text. For example, month 3 and day 7 become "03" and
-            ' "07".
+            ' Builds "yyyy-MM-dd 00:00:00" text for the first day and "yyyy-MM-dd 23:59:59" for the
+            ' last, so both whole days count. For example, month 3 and day 7 become "03" and "07".
             Dim strTime(5) As String, strTime1 As String, strTime2 As String
             strTime(0) = dtp1.Value.Year
             strTime(1) = "-"
@@ -92,7 +92,7 @@ Public Class frmTS
             strTime(2) = Format(dtp2.Value.Month, "00")
             strTime(3) = "-"
             strTime(4) = Format(dtp2.Value.Day, "00")
-            strTime(5) = " 00:00:00"
+            strTime(5) = " 23:59:59"
             strTime2 = strTime(0) + strTime(1) + strTime(2) + strTime(3) + strTime(4) + strTime(5)
             If InStr(cmdData.CommandText, "Where") <> 0 Then
                 cmdData.CommandText = cmdData.CommandText & " And (ClsDateTime>=? And ClsDateTime<=?)"
@@ -280,8 +280,21 @@ Public Class frmTS
         cmdData.Connection = cnData
 
 
-        ' No Where clause, so every row in ManCls is removed whatever filters are set.
+        ' The park, handset and date filters of the query choose the rows removed.
         cmdData.CommandText = "Delete From ManCls"
+        If cmbPark.Text <> "全部" Then
+            cmdData.CommandText = cmdData.CommandText & " Where ParkNo=?"
+            cmdData.Parameters.AddWithValue("@ParkNo", cmbPark.Text)
+        End If
+        If cmbHand.Text <> "全部" Then
+            cmdData.CommandText = cmdData.CommandText & IIf(InStr(cmdData.CommandText, "Where") <> 0, " And", " Where") & " HandNo=?"
+            cmdData.Parameters.AddWithValue("@HandNo", cmbHand.Text)
+        End If
+        If Not optAllTime.Checked Then
+            cmdData.CommandText = cmdData.CommandText & IIf(InStr(cmdData.CommandText, "Where") <> 0, " And", " Where") & " (ClsDateTime>=? And ClsDateTime<=?)"
+            cmdData.Parameters.AddWithValue("@Time1", Format(dtp1.Value, "yyyy-MM-dd") & " 00:00:00")
+            cmdData.Parameters.AddWithValue("@Time2", Format(dtp2.Value, "yyyy-MM-dd") & " 23:59:59")
+        End If
         cmdData.ExecuteNonQuery()
         cnData.Close()
         Me.Cursor = Cursors.Default

@@ -53,7 +53,11 @@ Start:
 
 
                 ReDim mBuf(36)
-                xCom.Read(mBuf, 0, 37)
+                ' A read returns what has arrived so far, so it is repeated until all 37 bytes are in.
+                i = 0
+                Do While i < 37
+                    i = i + xCom.Read(mBuf, i, 37 - i)
+                Loop
 
 
                 s = BitConverter.ToString(mBuf)

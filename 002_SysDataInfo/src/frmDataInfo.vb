@@ -4,7 +4,7 @@ Public NotInheritable Class frmDataInfo
     Dim intLOG As Integer = 0  '判断是否有新数据需要显示
     Private Sub frmDataInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Call DelDataInfo()
-        lbltimes.Text = "10" '秒
+        lbltimes.Text = "窗口将在6秒后自动关闭。" '秒
         '显示在屏幕的右下方
         Me.Left = Screen.PrimaryScreen.WorkingArea.Width - 290
         ' The form starts 4 px above the working-area bottom. timRef lifts it 2 px for each 0.02
@@ -67,12 +67,13 @@ Public NotInheritable Class frmDataInfo
 
         oCmd.CommandText = "Select * From sysmsg order by id"
         oRead = oCmd.ExecuteReader
+        ' An empty column reads as an empty text or 0, so such a row is still shown and deleted.
         While oRead.Read()
-            oMsgTime = oRead.Item("Msgtime")
-            oMsgType = oRead.Item("MsgType")
-            oParkNo = oRead.Item("ParkNo")
-            oHandNo = oRead.Item("HandNo")
-            oMoney = oRead.Item("PMoney")
+            oMsgTime = oRead.Item("Msgtime") & ""
+            oMsgType = Val(oRead.Item("MsgType") & "")
+            oParkNo = oRead.Item("ParkNo") & ""
+            oHandNo = oRead.Item("HandNo") & ""
+            oMoney = IIf(IsDBNull(oRead.Item("PMoney")), 0, oRead.Item("PMoney"))
             oID = oRead.Item("ID")
             Exit While
         End While
@@ -92,7 +93,7 @@ Public NotInheritable Class frmDataInfo
             oCmd.Parameters.AddWithValue("@Parkno", oParkNo)
             oRead = oCmd.ExecuteReader
             While oRead.Read()
-                strName = oRead.Item(0)
+                strName = oRead.Item(0) & ""
             End While
             oRead.Close()
             lblTime.Text = oMsgTime & "（" & IIf(strName = "", "未知车场", strName) & ")"

@@ -31,6 +31,11 @@ Namespace Global.System.Data.OleDb
             If Inner IsNot Nothing Then Inner.Close()
         End Sub
 
+        ''' <summary>Starts a transaction; closing the connection before Commit rolls it back.</summary>
+        Public Function BeginTransaction() As OleDbTransaction
+            Return New OleDbTransaction With {.Inner = Inner.BeginTransaction()}
+        End Function
+
         Public ReadOnly Property State As ConnectionState
             Get
                 Return If(Inner Is Nothing, ConnectionState.Closed, Inner.State)
@@ -39,6 +44,13 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Dispose() Implements IDisposable.Dispose
             Close()
+        End Sub
+    End Class
+
+    Friend Class OleDbTransaction
+        Friend Inner As SqliteTransaction
+        Public Sub Commit()
+            Inner.Commit()
         End Sub
     End Class
 
@@ -66,6 +78,8 @@ Namespace Global.System.Data.OleDb
     Friend Class OleDbCommand
         Public Connection As OleDbConnection
         Public CommandText As String
+        ''' <summary>As Jet asks; SQLite runs each command of a connection in its open transaction.</summary>
+        Public Transaction As OleDbTransaction
         Public ReadOnly Parameters As New OleDbParameterCollection
 
         ''' <summary>The command in SQLite's terms: each "?" outside quotes becomes the next
