@@ -315,7 +315,7 @@ ErrHandle:
         cdSave.FileName = ""
         cdSave.Filter = "EXCEL文件|*.xlsx"
         cdSave.ShowDialog()
-        If cdSave.FileName = "" And InStr(cdSave.FileName.ToLower, ".xls") = 0 Then
+        If cdSave.FileName = "" Or InStr(cdSave.FileName.ToLower, ".xls") = 0 Then
             Exit Sub
         End If
 
@@ -323,6 +323,7 @@ ErrHandle:
         curPath = Application.StartupPath()
         ' The template is copied over the chosen file and only the copy is filled, so temp.xlsx
         ' keeps its layout for the next export.
+        On Error GoTo ExportFailed
         FileCopy(curPath & "\" & "temp.xlsx", Me.cdSave.FileName)
 
         '====================================
@@ -428,7 +429,11 @@ ErrHandle:
         dtp2y.Value = Now()
         maxTSy = dtp2y.Value - dtp1y.Value
         MsgBox("数据导出到EXCEL成功！" & "共耗时：" & Format(maxTSy.TotalSeconds, "0.00") & "秒" & vbCrLf & "（系统导出准备约1秒钟，以后每秒约处理100条左右记录。）")
-
+        Exit Sub
+ExportFailed:
+        If oBook IsNot Nothing Then oBook.Close(False)
+        If oExcel IsNot Nothing Then oExcel.Quit()
+        ReportFailure(Me, "导出出错", Nothing)
     End Sub
 
     Private Sub dgvDuty_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDuty.CellContentClick
@@ -459,6 +464,7 @@ ErrHandle:
         curPath = Application.StartupPath()
         OneConnection.ConnectionString = ("Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" + curPath + "\\" + "asdpark.mdb")
 
+        On Error GoTo DeleteFailed
         OneConnection.Open()
         OneCommand.Connection = OneConnection
 
@@ -481,7 +487,9 @@ ErrHandle:
         ' Re-running the query clears the detail fields. That clears the plate and removes the
         ' delete menu until another row is picked.
         cmdQuery_Click(sender, e)
-
+        Exit Sub
+DeleteFailed:
+        ReportFailure(Me, "删除出错", OneConnection)
     End Sub
 
     Private Sub tsDelAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsDelAll.Click
@@ -501,6 +509,7 @@ ErrHandle:
         '=================================================
         curPath = Application.StartupPath()
         OneConnection.ConnectionString = ("Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" + curPath + "\\" + "asdpark.mdb")
+        On Error GoTo DeleteFailed
         OneConnection.Open()
         OneCommand.Connection = OneConnection
         OneCommand.CommandText = "Delete From CarInOut"
@@ -598,6 +607,9 @@ ErrHandle:
         OneConnection.Close()
         MsgBox("删除成功。点击确定按钮刷新显示。")
         cmdQuery_Click(sender, e)
+        Exit Sub
+DeleteFailed:
+        ReportFailure(Me, "删除出错", OneConnection)
     End Sub
 
     ''' <summary>

@@ -356,13 +356,14 @@ Err_Handle:
         cdSave.FileName = ""
         cdSave.Filter = "EXCEL文件|*.xlsx"
         cdSave.ShowDialog()
-        If cdSave.FileName = "" And InStr(cdSave.FileName.ToLower, ".xls") = 0 Then
+        If cdSave.FileName = "" Or InStr(cdSave.FileName.ToLower, ".xls") = 0 Then
             Exit Sub
         End If
         Me.Cursor = Cursors.WaitCursor
         Dim strDBPath As String = Application.StartupPath
         ' The template temp.xlsx must exist in the startup folder. It is copied to the chosen
         ' path, and then the copy is filled in.
+        On Error GoTo ExportFailed
         FileCopy(strDBPath & "\temp.xlsx", cdSave.FileName)
         '这里存放模板文件，在插入数据前将模板文件进行复制 
         Dim xTime1 As New DateTimePicker
@@ -436,6 +437,11 @@ Err_Handle:
         Dim xTime As TimeSpan = xTime2.Value - xTime1.Value
         Me.Cursor = Cursors.Default
         MsgBox("数据导出到EXCEL成功！共耗时：" & Format(xTime.TotalSeconds, "0.00") & "秒" & vbCrLf & "（系统导出准备约1秒钟，以后每秒约处理100条左右记录。）")
+        Exit Sub
+ExportFailed:
+        If xlsBook IsNot Nothing Then xlsBook.Close(False)
+        If xlsApp IsNot Nothing Then xlsApp.Quit()
+        ReportFailure(Me, "导出出错", Nothing)
     End Sub
 
     Private Sub cmdExportCWIti_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExportCWIti.Click
@@ -448,11 +454,12 @@ Err_Handle:
         cdSave.FileName = ""
         cdSave.Filter = "EXCEL文件|*.xlsx"
         cdSave.ShowDialog()
-        If cdSave.FileName = "" And InStr(cdSave.FileName.ToLower, ".xls") = 0 Then
+        If cdSave.FileName = "" Or InStr(cdSave.FileName.ToLower, ".xls") = 0 Then
             Exit Sub
         End If
         Me.Cursor = Cursors.WaitCursor
         Dim strDBPath As String = Application.StartupPath
+        On Error GoTo ExportFailed
         FileCopy(strDBPath & "\temp.xlsx", cdSave.FileName)
         '这里存放模板文件，在插入数据前将模板文件进行复制 
         Dim xTime1 As New DateTimePicker
@@ -503,6 +510,11 @@ Err_Handle:
         Dim xTime As TimeSpan = xTime2.Value - xTime1.Value
         Me.Cursor = Cursors.Default
         MsgBox("数据导出到EXCEL成功！共耗时：" & Format(xTime.TotalSeconds, "0.00") & "秒" & vbCrLf & "（系统导出准备约1秒钟，以后每秒约处理100条左右记录。）")
+        Exit Sub
+ExportFailed:
+        If xlsBook IsNot Nothing Then xlsBook.Close(False)
+        If xlsApp IsNot Nothing Then xlsApp.Quit()
+        ReportFailure(Me, "导出出错", Nothing)
     End Sub
 
     Private Sub txtECardNo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtECardNo.TextChanged
@@ -528,6 +540,7 @@ Err_Handle:
         '数据库连接检查
         Dim strDBPath As String = Application.StartupPath
         cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strDBPath & "\\asdpark.mdb"
+        On Error GoTo DeleteFailed
         cn.Open()
         cmd.Connection = cn
         If optGet.Checked Then
@@ -541,6 +554,9 @@ Err_Handle:
         MsgBox("删除成功。点击确定按钮刷新显示。")
         ' The query is re-run so the grid shows the data after the delete.
         cmdQuery_Click(sender, e)
+        Exit Sub
+DeleteFailed:
+        ReportFailure(Me, "删除出错", cn)
     End Sub
 
     Private Sub txtGCardNo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtGCardNo.TextChanged
@@ -561,6 +577,7 @@ Err_Handle:
         '数据库连接检查
         Dim strDBPath As String = Application.StartupPath
         cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strDBPath & "\\asdpark.mdb"
+        On Error GoTo DeleteFailed
         cn.Open()
         cmd.Connection = cn
         ' The WHERE clause is rebuilt from the controls as they are now, not from the last query
@@ -591,6 +608,9 @@ Err_Handle:
         Me.Cursor = Cursors.Default
         MsgBox("删除成功。点击确定按钮刷新显示。")
         cmdQuery_Click(sender, e)
+        Exit Sub
+DeleteFailed:
+        ReportFailure(Me, "删除出错", cn)
     End Sub
 
     Private Sub dgvDuty_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDuty.CellContentClick

@@ -188,12 +188,13 @@ ExitHere:
         cdSave.FileName = ""
         cdSave.Filter = "EXCEL文件|*.xlsx"
         cdSave.ShowDialog()
-        If cdSave.FileName = "" And InStr(cdSave.FileName.ToLower, ".xls") = 0 Then Exit Sub
+        If cdSave.FileName = "" Or InStr(cdSave.FileName.ToLower, ".xls") = 0 Then Exit Sub
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         strFileName = Application.StartupPath
         ' Requires temp.xlsx in the startup folder. The template is copied over the chosen file,
         ' which is then filled and saved in place.
+        On Error GoTo ExportFailed
         FileCopy(strFileName & "\temp.xlsx", cdSave.FileName)
         dtpBegin.Value = Now()
 
@@ -253,6 +254,11 @@ ExitHere:
         Me.Cursor = System.Windows.Forms.Cursors.Default
         MsgBox("数据导出到EXCEL成功！共耗时：" & Format(tspUse.TotalSeconds, "0.00") & "秒" & vbCrLf & _
                "（系统导出准备约1秒钟，以后每秒约处理100条左右记录。）")
+        Exit Sub
+ExportFailed:
+        If exlbook IsNot Nothing Then exlbook.Close(False)
+        If exlapp IsNot Nothing Then exlapp.Quit()
+        ReportFailure(Me, "导出出错", Nothing)
     End Sub
 
     Private Sub txtDutyCardNo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDutyCardNo.TextChanged
@@ -279,6 +285,7 @@ ExitHere:
         cmdDel = New OleDb.OleDbCommand()
         strFileName = Application.StartupPath
         cn_Del.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strFileName & "\\asdpark.mdb"
+        On Error GoTo DeleteFailed
         cn_Del.Open()
         cmdDel.Connection = cn_Del
         ' Matches on the card number and the clock-in time text shown in the boxes. Every row
@@ -292,6 +299,9 @@ ExitHere:
         MsgBox("删除成功。点击确定按钮刷新显示。")
         ' Re-running the query refreshes the grid, clears the detail boxes and removes the menu.
         cmdQuery_Click(sender, e)
+        Exit Sub
+DeleteFailed:
+        ReportFailure(Me, "删除出错", cn_Del)
     End Sub
 
     Private Sub tsDelAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsDelAll.Click
@@ -310,6 +320,7 @@ ExitHere:
         cmdDel = New OleDb.OleDbCommand()
         strFileName = Application.StartupPath
         cn_Del.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strFileName & "\\asdpark.mdb"
+        On Error GoTo DeleteFailed
         cn_Del.Open()
         cmdDel.Connection = cn_Del
         cmdDel.CommandText = "Delete From DutyInOut"
@@ -333,6 +344,9 @@ ExitHere:
         Me.Cursor = System.Windows.Forms.Cursors.Default
         MsgBox("删除成功。点击确定按钮刷新显示。")
         cmdQuery_Click(sender, e)
+        Exit Sub
+DeleteFailed:
+        ReportFailure(Me, "删除出错", cn_Del)
     End Sub
 
     Private Sub frmDutyInOut_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize

@@ -58,6 +58,7 @@ Public Class frmEveryDay
         cmd = New OleDb.OleDbCommand
         strBasePath = Application.StartupPath
         conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" + strBasePath + "\\asdpark.mdb"
+        On Error GoTo QueryFailed
         conn.Open()
         cmd.Connection = conn
 
@@ -149,7 +150,9 @@ Public Class frmEveryDay
         dtpResult.Value = Now
         Dim ts As TimeSpan = dtpResult.Value - dtpTime.Value
         lblTime.Text = Format(ts.TotalSeconds, "0.00") & " 秒"
-
+        Exit Sub
+QueryFailed:
+        ReportFailure(Me, "查询出错", conn)
     End Sub
 
     Private Sub cmdExport_Click(sender As System.Object, e As System.EventArgs) Handles cmdExport.Click
@@ -167,8 +170,8 @@ Public Class frmEveryDay
         cdSave.FileName = ""
         cdSave.Filter = "EXCEL文件|*.xlsx"
         cdSave.ShowDialog()
-        ' Exits only when no file name was chosen.
-        If cdSave.FileName = "" And InStr(cdSave.FileName.ToLower(), ".xls") = 0 Then
+        ' Exits when no file name was chosen or the name is not an Excel file.
+        If cdSave.FileName = "" Or InStr(cdSave.FileName.ToLower(), ".xls") = 0 Then
             Exit Sub
         End If
 
@@ -177,6 +180,7 @@ Public Class frmEveryDay
         strBasePath = Application.StartupPath
         ' The template is copied first and then filled, so its layout and sheet "sheet1" must
         ' exist.
+        On Error GoTo ExportFailed
         FileCopy(strBasePath + "\temp.xlsx", cdSave.FileName)
 
         Dim dtpTime As New DateTimePicker
@@ -238,7 +242,11 @@ Public Class frmEveryDay
 
         Me.Cursor = Cursors.Default
         MsgBox("数据导出到EXCEL成功！共耗时：" & Format(ts.TotalSeconds, "0.00") & "秒" & vbCrLf & "（系统导出准备约1秒钟，以后每秒约处理100条左右记录。）")
-
+        Exit Sub
+ExportFailed:
+        If xlsBook IsNot Nothing Then xlsBook.Close(False)
+        If excelApp IsNot Nothing Then excelApp.Quit()
+        ReportFailure(Me, "导出出错", Nothing)
     End Sub
 
     Private Sub frmEveryDay_Resize(sender As System.Object, e As System.EventArgs) Handles MyBase.Resize

@@ -82,6 +82,7 @@ Public Class frmNoCheck
         strPath = Application.StartupPath
         dtpBeg.Value = Now()
         Conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strPath & "\\asdpark.mdb"
+        On Error GoTo QueryFailed
         Conn.Open()
 
         Cmd.Connection = Conn
@@ -141,7 +142,9 @@ Public Class frmNoCheck
         lblTime.Text = Format(tsTime.TotalSeconds, "0.00") & " 秒"
         ' Export stays disabled until a query has bound data to the grid.
         cmdExport.Enabled = True
-
+        Exit Sub
+QueryFailed:
+        ReportFailure(Me, "查询出错", Conn)
     End Sub
 
     Private Sub cmdExport_Click(sender As System.Object, e As System.EventArgs) Handles cmdExport.Click
@@ -157,7 +160,7 @@ Public Class frmNoCheck
         cdSave.FileName = ""
         cdSave.Filter = "EXCEL文件|*.xlsx"
         cdSave.ShowDialog()
-        If cdSave.FileName = "" And InStr(cdSave.FileName.ToLower, ".xls") = 0 Then
+        If cdSave.FileName = "" Or InStr(cdSave.FileName.ToLower, ".xls") = 0 Then
             Exit Sub
         End If
         Cursor = Cursors.WaitCursor
@@ -166,6 +169,7 @@ Public Class frmNoCheck
         strPath = Application.StartupPath
         ' The template in the startup folder is copied over the chosen file and the copy is
         ' edited, so the template itself is left unchanged.
+        On Error GoTo ExportFailed
         FileCopy(strPath & "\temp.xlsx", cdSave.FileName)
 
         Dim dtpBeg As New DateTimePicker, dtpEnd As New DateTimePicker
@@ -234,6 +238,11 @@ Public Class frmNoCheck
 
         MsgBox("数据导出到EXCEL成功！共耗时：" & Format(tsTime.TotalSeconds, "0.00") & "秒" & vbNewLine & _
                "（系统导出准备约1秒钟，以后每秒约处理100条左右记录。）")
+        Exit Sub
+ExportFailed:
+        If workBooks IsNot Nothing Then workBooks.Close(False)
+        If myExcel IsNot Nothing Then myExcel.Quit()
+        ReportFailure(Me, "导出出错", Nothing)
     End Sub
 
     Private Sub dgvData_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvData.CellContentClick
@@ -261,6 +270,7 @@ Public Class frmNoCheck
 
         strPath = Application.StartupPath
         Conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strPath & "\\asdpark.mdb"
+        On Error GoTo DeleteFailed
         Conn.Open()
 
         Cmd.Connection = Conn
@@ -276,6 +286,9 @@ Public Class frmNoCheck
         MsgBox("删除成功。点击确定按钮刷新显示。")
         ' This re-runs the query with the current filters to refresh the grid and the count.
         cmdQuery_Click(sender, e)
+        Exit Sub
+DeleteFailed:
+        ReportFailure(Me, "删除出错", Conn)
     End Sub
 
     Private Sub txtTime_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtTime.TextChanged
@@ -301,6 +314,7 @@ Public Class frmNoCheck
 
         strPath = Application.StartupPath
         Conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strPath & "\\asdpark.mdb"
+        On Error GoTo DeleteFailed
         Conn.Open()
 
         Cmd.Connection = Conn
@@ -325,6 +339,9 @@ Public Class frmNoCheck
         Cursor = Cursors.Default
         MsgBox("删除成功。点击确定按钮刷新显示。")
         cmdQuery_Click(sender, e)
+        Exit Sub
+DeleteFailed:
+        ReportFailure(Me, "删除出错", Conn)
     End Sub
     Private Sub cmdQuit_Click(sender As System.Object, e As System.EventArgs) Handles cmdQuit.Click
         Me.Dispose()

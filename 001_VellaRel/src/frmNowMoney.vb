@@ -22,6 +22,7 @@ Public Class frmNowMoney
     Dim SID As Integer
     Dim intNums As Integer
     Private Sub frmNowMoney_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        cn_Ref.Close()
         isOpen = False
     End Sub
 
@@ -80,6 +81,7 @@ Public Class frmNowMoney
             RefInfo.PMinutes(i) = dr.Item("PMintues")               '停车时长
             RefInfo.PMoney(i) = CDbl(dr.Item("PMoney"))             '停车费用
         Loop
+        dr.Close()
         RefInfo.intNums = i
         If RefInfo.intNums < 1 Then GoTo Last
         ' The list is cleared only after at least one row was read, so an empty result keeps the

@@ -44,6 +44,7 @@ Public Class frmQueryCarTime
         tmStart.Value = Now
 
         sConn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" + sPath + "\\asdpark.mdb"
+        On Error GoTo QueryFailed
         sConn.Open()
         sComm.Connection = sConn
         sComm.CommandText = "Select ParkNo as 车场号, HandNo as 手持机号,QueryTime as 查询时间,CarNo as 被查车牌,QGetTime as 刷卡时间,DataType as 刷卡类型 from QueryCarTime"
@@ -106,6 +107,9 @@ Public Class frmQueryCarTime
         semdTime = tmEnd.Value - tmStart.Value
         lblTime.Text = Format(semdTime.TotalSeconds, "0.00") & " 秒"
         cmdExport.Enabled = True
+        Exit Sub
+QueryFailed:
+        ReportFailure(Me, "查询出错", sConn)
     End Sub
 
     Private Sub cmbPark_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPark.SelectedIndexChanged
@@ -147,11 +151,12 @@ Public Class frmQueryCarTime
         cdSave.FileName = ""
         cdSave.Filter = "EXCEL文件|*.xlsx"
         cdSave.ShowDialog()
-        If cdSave.FileName = "" And InStr(cdSave.FileName.ToLower, ".xls") = 0 Then Exit Sub
+        If cdSave.FileName = "" Or InStr(cdSave.FileName.ToLower, ".xls") = 0 Then Exit Sub
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         Dim sPath As String = Application.StartupPath
         ' The chosen file is replaced with a copy of the template temp.xlsx from the startup
         ' folder, and Excel then writes into that copy.
+        On Error GoTo ExportFailed
         FileSystem.FileCopy(sPath & "\temp.xlsx", cdSave.FileName)  '复制文件，增加EXCEL模板下载功能。
 
         Dim dtp1, dtp2 As New DateTimePicker
@@ -219,6 +224,11 @@ Public Class frmQueryCarTime
         semdTime = dtp2.Value - dtp1.Value
         Me.Cursor = System.Windows.Forms.Cursors.Default
         MsgBox("数据导出到EXCEL成功！共耗时：" & Format(semdTime.TotalSeconds, "0.00") & "秒" & Chr(13) & Chr(10) & "（系统导出准备约1秒钟，以后每秒约处理100条左右记录。）")
+        Exit Sub
+ExportFailed:
+        If objDoc IsNot Nothing Then objDoc.Close(False)
+        If objExcel IsNot Nothing Then objExcel.Quit()
+        ReportFailure(Me, "导出出错", Nothing)
     End Sub
 
     Private Sub cmdQuit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdQuit.Click
@@ -241,6 +251,7 @@ Public Class frmQueryCarTime
         Dim sPath As String = Application.StartupPath
 
         sConn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" + sPath + "\\asdpark.mdb"
+        On Error GoTo DeleteFailed
         sConn.Open()
         sComm.Connection = sConn
         ' This deletes every record that shares this query time, park and device, using the values
@@ -255,6 +266,9 @@ Public Class frmQueryCarTime
         MsgBox("删除成功。点击确定按钮刷新显示。")
         ' Running the query again refreshes both the grid and the record count.
         cmdQuery_Click(sender, e)
+        Exit Sub
+DeleteFailed:
+        ReportFailure(Me, "删除出错", sConn)
     End Sub
 
     Private Sub dgvData_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvData.CellContentClick
@@ -290,6 +304,7 @@ Public Class frmQueryCarTime
         Dim sPath As String = Application.StartupPath
 
         sConn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" + sPath + "\\asdpark.mdb"
+        On Error GoTo DeleteFailed
         sConn.Open()
         sComm.Connection = sConn
         sComm.CommandText = "Delete From QueryCarTime"
@@ -313,5 +328,8 @@ Public Class frmQueryCarTime
         Me.Cursor = System.Windows.Forms.Cursors.Default
         MsgBox("删除成功。点击确定按钮刷新显示。")
         cmdQuery_Click(sender, e)
+        Exit Sub
+DeleteFailed:
+        ReportFailure(Me, "删除出错", sConn)
     End Sub
 End Class

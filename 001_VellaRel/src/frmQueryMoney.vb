@@ -71,6 +71,7 @@ Public Class frmQueryMoney
         Dim str1 As String, str2 As String
 
         Conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & STPath & "\\asdpark.mdb"
+        On Error GoTo QueryFailed
         Conn.Open()
         CMD.Connection = Conn
         CMD.CommandText = "Select ParkNo as 车场号, HandNo as 手持机号,QueryTime as 查询时间,Pmoney as 收费总额,PNums as 收费笔数,QTime1 as 开始时间,QTime2 as 截止时间 from QueryMoney"
@@ -133,7 +134,9 @@ Public Class frmQueryMoney
         lblTime.Text = Format(asdTime2v.TotalSeconds, "0.00") & " 秒"
         ' Export stays disabled until a query has filled the grid.
         cmdExport.Enabled = True
-
+        Exit Sub
+QueryFailed:
+        ReportFailure(Me, "查询出错", Conn)
     End Sub
 
     Private Sub cmdExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExport.Click
@@ -147,7 +150,7 @@ Public Class frmQueryMoney
         cdSave.FileName = ""
         cdSave.Filter = "EXCEL文件|*.xlsx"
         cdSave.ShowDialog()
-        If cdSave.FileName = "" And InStr(cdSave.FileName.ToLower, ".xls") = 0 Then
+        If cdSave.FileName = "" Or InStr(cdSave.FileName.ToLower, ".xls") = 0 Then
             Exit Sub
         End If
 
@@ -158,6 +161,7 @@ Public Class frmQueryMoney
 
         ' The template temp.xlsx in the startup folder is copied to the chosen name and then
         ' filled. It needs a sheet named "sheet1".
+        On Error GoTo ExportFailed
         FileCopy(STPath & "\temp.xlsx", cdSave.FileName)
 
         Dim asdTime1 As New DateTimePicker
@@ -231,6 +235,11 @@ Public Class frmQueryMoney
         Dim ts As TimeSpan = asdTime2.Value - asdTime1.Value
         Me.Cursor = Cursors.Default
         MsgBox("数据导出到EXCEL成功！共耗时：" & Format(ts.TotalSeconds, "0.00") & "秒" & vbCrLf & "（系统导出准备约1秒钟，以后每秒约处理100条左右记录。）")
+        Exit Sub
+ExportFailed:
+        If xlBook IsNot Nothing Then xlBook.Close(False)
+        If xlApp IsNot Nothing Then xlApp.Quit()
+        ReportFailure(Me, "导出出错", Nothing)
     End Sub
 
     Private Sub cmdQuit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdQuit.Click
@@ -267,6 +276,7 @@ Public Class frmQueryMoney
         Dim CMD As New OleDbCommand
         Dim STPath = Application.StartupPath
         Conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & STPath & "\\asdpark.mdb"
+        On Error GoTo DeleteFailed
         Conn.Open()
         CMD.Connection = Conn
         ' Every row with this time, park and terminal is removed, not only one.
@@ -282,7 +292,9 @@ Public Class frmQueryMoney
 
         ' Re-running the query refreshes the grid and the count after the delete.
         cmdQuery_Click(sender, e)
-
+        Exit Sub
+DeleteFailed:
+        ReportFailure(Me, "删除出错", Conn)
     End Sub
 
     Private Sub tsDelAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsDelAll.Click
@@ -295,6 +307,7 @@ Public Class frmQueryMoney
         Dim CMD As New OleDbCommand
         Dim STPath = Application.StartupPath
         Conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & STPath & "\\asdpark.mdb"
+        On Error GoTo DeleteFailed
         Conn.Open()
         CMD.Connection = Conn
         ' Only the park and terminal filters narrow this delete. With both set to 全部, every row in
@@ -318,5 +331,8 @@ Public Class frmQueryMoney
         MsgBox("删除成功。点击确定按钮刷新显示。")
 
         cmdQuery_Click(sender, e)
+        Exit Sub
+DeleteFailed:
+        ReportFailure(Me, "删除出错", Conn)
     End Sub
 End Class

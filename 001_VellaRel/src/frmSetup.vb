@@ -163,6 +163,7 @@ Public Class frmSetup
         cnn.Close()
         Exit Function
 handle:
+        cnn.Close()
         Err.Clear()
         SaveSysInfo = False
     End Function

@@ -52,6 +52,7 @@ Public Class frmTS
         tp.Value = Now
 
         cnData.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strAddie & "\\asdpark.mdb"
+        On Error GoTo QueryFailed
         cnData.Open()
         cmdData.Connection = cnData
 
@@ -141,6 +142,9 @@ Public Class frmTS
 
         ' Export stays disabled until at least one query has run.
         cmdExport.Enabled = True
+        Exit Sub
+QueryFailed:
+        ReportFailure(Me, "查询出错", cnData)
     End Sub
 
     Private Sub cmdExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExport.Click
@@ -153,11 +157,12 @@ Public Class frmTS
         cdSave.Filter = "EXCEL文件|*.xlsx"
         cdSave.ShowDialog()
         ' Cancelling the dialog leaves FileName empty, which ends here.
-        If cdSave.FileName = "" And InStr(cdSave.FileName.ToLower, ".xls") = 0 Then Exit Sub
+        If cdSave.FileName = "" Or InStr(cdSave.FileName.ToLower, ".xls") = 0 Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
         Dim strAddie As String = Application.StartupPath
         ' temp.xlsx from the startup folder is copied over the chosen file. The template must
         ' contain a sheet named "sheet1".
+        On Error GoTo ExportFailed
         FileCopy(strAddie & "\temp.xlsx", cdSave.FileName)
         Dim tp As New DateTimePicker
         Dim tp2 As New DateTimePicker
@@ -231,6 +236,11 @@ Public Class frmTS
         Dim ts1 As TimeSpan = tp2.Value - tp.Value
         Me.Cursor = Cursors.Default
         MsgBox("数据导出到EXCEL成功！共耗时：" & Format(ts1.TotalSeconds, "0.00") & "秒" + vbCrLf + "（系统导出准备约1秒钟，以后每秒约处理100条左右记录。）")
+        Exit Sub
+ExportFailed:
+        If xlbook IsNot Nothing Then xlbook.Close(False)
+        If xls IsNot Nothing Then xls.Quit()
+        ReportFailure(Me, "导出出错", Nothing)
     End Sub
 
     ''' <summary>
@@ -253,6 +263,7 @@ Public Class frmTS
         Dim strAddie As String = Application.StartupPath
 
         cnData.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strAddie & "\\asdpark.mdb"
+        On Error GoTo DeleteFailed
         cnData.Open()
         cmdData.Connection = cnData
 
@@ -266,6 +277,9 @@ Public Class frmTS
         MsgBox("删除成功。点击确定按钮刷新显示。")
         ' Re-runs the query with the current filters.
         cmdQuery_Click(sender, e)
+        Exit Sub
+DeleteFailed:
+        ReportFailure(Me, "删除出错", cnData)
     End Sub
 
     Private Sub tsDelAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsDelAll.Click
@@ -276,6 +290,7 @@ Public Class frmTS
         Dim strAddie As String = Application.StartupPath
 
         cnData.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strAddie & "\\asdpark.mdb"
+        On Error GoTo DeleteFailed
         cnData.Open()
         cmdData.Connection = cnData
 
@@ -300,6 +315,9 @@ Public Class frmTS
         Me.Cursor = Cursors.Default
         MsgBox("删除成功。点击确定按钮刷新显示。")
         cmdQuery_Click(sender, e)
+        Exit Sub
+DeleteFailed:
+        ReportFailure(Me, "删除出错", cnData)
     End Sub
 
     Private Sub dgvData_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvData.CellContentClick

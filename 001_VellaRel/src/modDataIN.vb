@@ -271,7 +271,7 @@ GOOUT:
         cmdTest.CommandText = "update handstatus set Status=0  where handno='" + strGetHandNo & "'"
         cmdTest.ExecuteNonQuery()
         MsConn.Close()
-        If SysInfo.IsShowInfo And SysInfo.Sound_Conn Then
+        If SysInfo.IsShowInfo And SysInfo.Show_Conn Then
             SaveDataInfo(Now.ToString, 0, Mid$(strGetHandNo, 1, 3), Mid$(strGetHandNo, 4, 2), 0)
         End If
 
@@ -408,8 +408,8 @@ GOOUT:
         '暂存卡内的余额
         Dim dbLeftMoney As Double
 
-        ' Opens its own connection, separate from the heartbeat one. There is no error handler
-        ' here, so failures reach the handler in DoWithDataRcv.
+        ' Opens its own connection, separate from the heartbeat one. An error closes the reader
+        ' and the connection, and is then passed on to the handler in DoWithDataRcv.
         Dim MsConn As OleDbConnection
         Dim StrAppPath As String
         Dim cmdTest As OleDbCommand
@@ -430,6 +430,7 @@ GOOUT:
 
 
         DoWith35Data = False
+        On Error GoTo CloseAll
         '初始化操作符
         MsConn = New OleDbConnection
         '建立数据库连接
@@ -767,14 +768,14 @@ GOOUT:
             strCarInT = ""
             strCarOutT = ""
             Do While dr.Read()
-                ' Once reached, Resume Next stays active for the rest of this call. Later errors
-                ' in this function are then skipped instead of reaching DoWithDataRcv.
+                ' An empty time is skipped. After the loop errors go to CloseAll again.
                 On Error Resume Next
                 strCarInT = dr("InTime")
                 strCarOutT = dr("OutTime")
                 Exit Do
             Loop
             dr.Close()
+            On Error GoTo CloseAll
             Dim isInCar As Boolean = IIf(strCarInT = "", True, False)
             ' The DateTimePicker turns the stored time text into a date value.
             Dim dtInPicker As New DateTimePicker
@@ -1018,7 +1019,11 @@ GOOUT:
 
             End If
         End If
-
+        Exit Function
+CloseAll:
+        If dr IsNot Nothing Then dr.Close()
+        MsConn.Close()
+        Throw Err.GetException()
     End Function
 
     ''' <summary>

@@ -90,16 +90,17 @@ Module modSys
     End Function
     Public Function GetSysInfo() As Boolean
         Dim ii As Boolean = True
-        ' Any error below jumps to err_, so the function returns False instead of raising.
+        Dim cnn As OleDbConnection
+        Dim cmd As OleDbCommand
+        Dim dtr As OleDbDataReader
+        ' Any error below jumps to err_, which closes the reader and the connection, so the
+        ' function returns False instead of raising.
         On Error GoTo err_
         If Not GetReg() Then
 
         Else
 
             ii = True
-            Dim cnn As OleDbConnection
-            Dim cmd As OleDbCommand
-            Dim dtr As OleDbDataReader
             cnn = New OleDbConnection
             cmd = New OleDbCommand
             Dim strStart As String = System.Windows.Forms.Application.StartupPath
@@ -165,6 +166,18 @@ Module modSys
         End If
 err_:
         Err.Clear()
+        If dtr IsNot Nothing Then dtr.Close()
+        If cnn IsNot Nothing Then cnn.Close()
         GetSysInfo = False
     End Function
+
+    ''' <summary>
+    ''' Ends a failed query, delete or export: the connection is closed, the cursor comes back and
+    ''' the error is shown after its title, such as 删除出错.
+    ''' </summary>
+    Public Sub ReportFailure(ByVal form As Form, ByVal title As String, ByVal conn As OleDbConnection)
+        If conn IsNot Nothing Then conn.Close()
+        form.Cursor = Cursors.Default
+        MsgBox(title & "：" & Err.Description)
+    End Sub
 End Module
