@@ -268,7 +268,7 @@ Public Class frmCarInOut
         Exit Sub
 ErrHandle:
         If OneConnection.State <> ConnectionState.Closed Then OneConnection.Close()
-        MsgBox("查询出错：" & Err.Description)
+        ReportFailure(Me, "查询出错", Nothing)
         Err.Clear()
     End Sub
 

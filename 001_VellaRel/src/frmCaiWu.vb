@@ -178,7 +178,7 @@ Err_Handle:
         If cn_CW.State <> ConnectionState.Closed Then
             cn_CW.Close()
         End If
-        MsgBox("查询出错：" & Err.Description)
+        ReportFailure(Me, "查询出错", Nothing)
         Err.Clear()
     End Sub
 
@@ -342,7 +342,7 @@ Err_Handle:
         If cn_CW.State <> ConnectionState.Closed Then
             cn_CW.Close()
         End If
-        MsgBox("统计出错：" & Err.Description)
+        ReportFailure(Me, "统计出错", Nothing)
         Err.Clear()
     End Sub
 

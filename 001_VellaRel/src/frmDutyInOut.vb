@@ -150,7 +150,7 @@ ExitHere:
         Else
             cn_Duty.Close()
         End If
-        MsgBox("查询出错：" & Err.Description)
+        ReportFailure(Me, "查询出错", Nothing)
         Err.Clear()
     End Sub
 
