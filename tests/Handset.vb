@@ -22,7 +22,7 @@ Public Class Handset
         Dim greeting() As Byte = {0, 0, 0, 0, 0, 0, 0, 0, 0}
         Text.Encoding.ASCII.GetBytes(handNo, 0, 5, greeting, 3)
         Stream.Write(greeting, 0, 9)
-        WaitFor(Function() Sql("Select * From handstatus Where HandNo='" & handNo & "' And Status=1").Count = 1)
+        Pump(Function() Sql("Select * From handstatus Where HandNo='" & handNo & "' And Status=1").Count = 1)
     End Sub
 
     ''' <summary>Reads exactly n bytes of reply.</summary>

@@ -5,7 +5,7 @@ Public Class HandsetTests
     Const Park105 As String = "Insert Into ParkInfo Values ('105','东区',100,50)"
 
     Private Shared Function Row(ByVal sql As String) As Object()
-        WaitFor(Function() Support.Sql(sql).Count > 0)
+        Pump(Function() Support.Sql(sql).Count > 0)
         Return Support.Sql(sql)(0)
     End Function
 
@@ -17,9 +17,9 @@ Public Class HandsetTests
             Sql("Update handstatus Set UpdateTime='2000-01-01 00:00:00'")
             h.Heartbeat()
             Assert.Equal(New Byte() {66}, h.Reply(1))
-            WaitFor(Function() CStr(Scalar("Select UpdateTime From handstatus")) <> "2000-01-01 00:00:00")
+            Pump(Function() CStr(Scalar("Select UpdateTime From handstatus")) <> "2000-01-01 00:00:00")
         End Using
-        WaitFor(Function() Not CBool(Scalar("Select Status From handstatus Where HandNo='00701'")))
+        Pump(Function() Not CBool(Scalar("Select Status From handstatus Where HandNo='00701'")))
     End Sub
 
     <Fact>
@@ -32,7 +32,7 @@ Public Class HandsetTests
             Assert.Equal(reply.Take(16).Sum(Function(b) CInt(b)), reply(16) * 256 + reply(17))
             Dim entry() As Object = Row("Select CarNo,InTime,OutTime,CardType,CardNo,ParkNo,HandNoIn From CarInOut")
             Assert.Equal(New Object() {"粤B123456", "2026-12-01 08:30", "N/A", "小客车", 266L, "东区", "01"}, entry)
-            WaitFor(Function() CLng(Scalar("Select FreeParkNums From ParkInfo")) = 49)
+            Pump(Function() CLng(Scalar("Select FreeParkNums From ParkInfo")) = 49)
             ' A resent entry stores no second row and takes no second space.
             h.Send(Handset.Body(0, cardNo:=&H10A))
             h.Reply(18)
@@ -47,8 +47,8 @@ Public Class HandsetTests
             Row("Select * From lastonecar Where PMoney=266 And CardNo=266")
             Assert.Equal(New Object() {"2026-12-01 10:45", 266.0, "02时15分", "01", 1L},
                          Sql("Select OutTime,PMoney,PMintues,HandNoOut,(Select Count(*) From CarInOut) From CarInOut")(0))
-            WaitFor(Function() CLng(Scalar("Select FreeParkNums From ParkInfo")) = 50)
-            WaitFor(Function() CStr(Scalar("Select UpdateTime From handstatus")) <> "2000-01-01 00:00:00")
+            Pump(Function() CLng(Scalar("Select FreeParkNums From ParkInfo")) = 50)
+            Pump(Function() CStr(Scalar("Select UpdateTime From handstatus")) <> "2000-01-01 00:00:00")
             Assert.Equal(New Object() {"105", "01 "}, Row("Select ParkNo,HandNo From SysMsg Where MsgType=2 And PMoney=266"))
 
             ' A body whose checksum does not match is answered 0x31 and not stored.
@@ -71,7 +71,7 @@ Public Class HandsetTests
 
             h.Send(Handset.Body(4, b31:=0, b32:=30))
             h.Reply(18)
-            WaitFor(Function() CLng(Scalar("Select FreeParkNums From ParkInfo")) = 30)
+            Pump(Function() CLng(Scalar("Select FreeParkNums From ParkInfo")) = 30)
             Assert.Equal(30, SysInfo.intParkFreeNums(1))
 
             Dim duty() As Byte = Handset.Body(6, cardType:=&HAC, cardNo:=9)

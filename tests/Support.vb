@@ -52,15 +52,6 @@ Public Module Support
         Return Sql(text)(0)(0)
     End Function
 
-    ''' <summary>Waits up to 10 s for a condition, such as a row that a handset thread writes.</summary>
-    Public Sub WaitFor(ByVal condition As Func(Of Boolean))
-        Dim until As Date = Now.AddSeconds(10)
-        While Not condition()
-            If Now > until Then Throw New TimeoutException("condition not met")
-            Threading.Thread.Sleep(50)
-        End While
-    End Sub
-
     ''' <summary>Starts frmMain as the program does, behind its licence prompt, which is refused;
     ''' its load and its first status tick run, and that tick closes it.</summary>
     Public Function RunMainUntilClosed(Optional ByVal beforeTick As Action(Of VellaRel.frmMain) = Nothing) As VellaRel.frmMain
@@ -68,18 +59,15 @@ Public Module Support
         Answering(Sub()
                       main.Show()
                       If beforeTick IsNot Nothing Then beforeTick(main)
-                      Dim until As Date = Now.AddSeconds(10)
-                      While Not main.IsDisposed And Now < until
-                          Application.DoEvents()
-                          Threading.Thread.Sleep(20)
-                      End While
+                      Pump(Function() main.IsDisposed)
                   End Sub)
         Assert.True(main.IsDisposed)
         VellaRel.modDataIN.isThreadOut = False
         Return main
     End Function
 
-    ''' <summary>Lets the forms' timers run until a condition holds (10 s at most).</summary>
+    ''' <summary>Waits up to 10 s for a condition, such as a row that a handset thread writes, while
+    ''' the forms' timers run.</summary>
     Public Sub Pump(ByVal condition As Func(Of Boolean))
         Dim until As Date = Now.AddSeconds(10)
         While Not condition()
