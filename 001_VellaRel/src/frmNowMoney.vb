@@ -79,7 +79,7 @@ Public Class frmNowMoney
             RefInfo.OutTime(i) = dr.Item("OutTime")                 '出场时间
             RefInfo.ParkNo(i) = dr.Item("ParkNo")                   '停车场名称
             RefInfo.PMinutes(i) = dr.Item("PMintues")               '停车时长
-            RefInfo.PMoney(i) = CDbl(dr.Item("PMoney"))             '停车费用
+            RefInfo.PMoney(i) = dr.Item("PMoney")             '停车费用
         Loop
         dr.Close()
         RefInfo.intNums = i

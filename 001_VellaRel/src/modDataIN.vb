@@ -98,7 +98,7 @@ Module modDataIN
         cmdTest.ExecuteNonQuery()
         cmdTest.Parameters.Clear()
         '新增在线记录
-        cmdTest.CommandText = "insert into handstatus (handno,status,connNo,UpdateTime) values (?,1," & CStr(NowConnID) & ",'" & Now.ToString & "')"
+        cmdTest.CommandText = "insert into handstatus (handno,status,connNo,UpdateTime) values (?,1," & NowConnID & ",'" & Now.ToString & "')"
         cmdTest.Parameters.AddWithValue("@handno", strGetHandNo)
         cmdTest.ExecuteNonQuery()
         cmdTest.Parameters.Clear()
@@ -452,10 +452,6 @@ GOOUT:
         '下面是对车牌号的处理
         strCarNo = GetCarBand(str35Data)
 
-        Dim strTempHex As String
-        Dim dbTempMoney As Double
-        Dim strTempCardNo As String
-
         ' Each time byte is BCD: Hex gives its digits and Val reads them as decimal. For example,
         ' bytes 9-13 = &H30, &H08, &H17, &H05, &H24 give "2024-05-17 08:30".
         strIntime = "20" & Format(Val(Hex(str35Data(13))), "00") & "-" & Format(Val(Hex(str35Data(12))), "00") & "-" & Format(Val(Hex(str35Data(11))), "00") & " " & Format(Val(Hex(str35Data(10))), "00") & ":" & Format(Val(Hex(str35Data(9))), "00")
@@ -468,9 +464,7 @@ GOOUT:
         If Hex(str35Data(20)).Length = 1 Then
             dbPayMoney = CLng("&H" & Hex(str35Data(19)) & "0" & Hex(str35Data(20))) + str35Data(21) / 100
         Else
-            strTempHex = "&H" & Hex(str35Data(19)) & Hex(str35Data(20))
-            dbTempMoney = CLng(strTempHex)
-            dbPayMoney = dbTempMoney + str35Data(21) / 100
+            dbPayMoney = CLng("&H" & Hex(str35Data(19)) & Hex(str35Data(20))) + str35Data(21) / 100
         End If
 
         dbLeftMoney = 0
@@ -490,8 +484,7 @@ GOOUT:
         If Hex(str35Data(26)).Length = 1 Then
             strCardNo = CStr(CLng("&H" & Hex(str35Data(27)) & "0" & Hex(str35Data(26))))
         Else
-            strTempCardNo = "&H" & Hex(str35Data(27)) & Hex(str35Data(26))
-            strCardNo = CStr(CLng(strTempCardNo))
+            strCardNo = CStr(CLng("&H" & Hex(str35Data(27)) & Hex(str35Data(26))))
         End If
 
         strParkNo = ""
@@ -527,7 +520,7 @@ GOOUT:
             '不检测的停车记录
             cmdTest.CommandText = "Insert Into NoCheck (ParkNo,HandNo,QueryTime,Nums) values (?,'" & strHandNo & "','" & Now.ToString & "'," & intDataNums & ")"
             ' Type 3 only logs the count from bytes 31-32 for this park and handset.
-            cmdTest.Parameters.AddWithValue("@ParkNo", If(strParkNo, ""))
+            cmdTest.Parameters.AddWithValue("@ParkNo", strParkNo)
             cmdTest.ExecuteNonQuery()
             cmdTest.Parameters.Clear()
         End If
@@ -548,7 +541,7 @@ GOOUT:
                 ' part and byte 5 is hundredths.
                 dbPayMoney = Val("&H" + Hex(str35Data(3)) & IIf(Hex(str35Data(4)).Length = 1, "0" + Hex(str35Data(4)), Hex(str35Data(4)))) + str35Data(5) / 100
                 cmdTest.CommandText = "Insert into dutyinout (DutyCardNo,DutyInTime,DutyInMoney,ParkNo,HandNo) values (" & strCardNo & ",'" & strIntime & "'," & dbPayMoney & ",?,'" & strHandNo & "')"
-                cmdTest.Parameters.AddWithValue("@ParkNo", If(strParkNo, ""))
+                cmdTest.Parameters.AddWithValue("@ParkNo", strParkNo)
 
                 cmdTest.ExecuteNonQuery()
                 cmdTest.Parameters.Clear()
@@ -584,7 +577,7 @@ GOOUT:
             dr.Close()
             If intPaiHao = 0 Then
                 cmdTest.CommandText = "Insert into CaiWuGetMoney (CWCardNo,OutTime,OutMoney,ParkNo,HandNo,allmoney) values (" & strCardNo & ",'" & strIntime & "'," & dbPayMoney & ",?,'" & strHandNo & "'," & dbLeftMoney & ")"
-                cmdTest.Parameters.AddWithValue("@ParkNo", If(strParkNo, ""))
+                cmdTest.Parameters.AddWithValue("@ParkNo", strParkNo)
                 cmdTest.ExecuteNonQuery()
                 cmdTest.Parameters.Clear()
             End If
@@ -600,7 +593,7 @@ GOOUT:
             dr.Close()
             If intPaiHao = 0 Then
                 cmdTest.CommandText = "Insert into CaiWuEmptyMoney (CWCardNo,EmptyTime,OutMoney,ParkNo,HandNo,NowMoney) values (" & strCardNo & ",'" & strIntime & "'," & dbPayMoney & ",?,'" & strHandNo & "'," & dbLeftMoney & ")"
-                cmdTest.Parameters.AddWithValue("@ParkNo", If(strParkNo, ""))
+                cmdTest.Parameters.AddWithValue("@ParkNo", strParkNo)
                 cmdTest.ExecuteNonQuery()
                 cmdTest.Parameters.Clear()
             End If
@@ -621,8 +614,8 @@ GOOUT:
             If dr.Item(0) = 0 Then
                 dr.Close()
                 cmdTest.CommandText = "Insert into CarInOut (CarNo,InTime,OutTime,CardType,CardNo,ParkNo,HandNoIn) values ('" & strCarNo & "','" & strIntime & "','N/A',?," & strCardNo & ",?,'" & strHandNo & "')"
-                cmdTest.Parameters.AddWithValue("@CardType", If(strCardType, ""))
-                cmdTest.Parameters.AddWithValue("@ParkNo", If(strParkNo, ""))
+                cmdTest.Parameters.AddWithValue("@CardType", strCardType)
+                cmdTest.Parameters.AddWithValue("@ParkNo", strParkNo)
                 cmdTest.ExecuteNonQuery()
                 cmdTest.Parameters.Clear()
                 ' Parks are matched by name, but ParkInfo rows are keyed by ParkID.
@@ -630,7 +623,7 @@ GOOUT:
                     If strParkNo = SysInfo.ParkName(intPaiIn) Then
                         SysInfo.intParkFreeNums(intPaiIn) = SysInfo.intParkFreeNums(intPaiIn) - 1
                         cmdTest.CommandText = "update ParkInfo set FreeParkNums =" & SysInfo.intParkFreeNums(intPaiIn) & " Where ParkNo=?"
-                        cmdTest.Parameters.AddWithValue("@ParkNo", If(SysInfo.ParkID(intPaiIn), ""))
+                        cmdTest.Parameters.AddWithValue("@ParkNo", SysInfo.ParkID(intPaiIn))
                         cmdTest.ExecuteNonQuery()
                         cmdTest.Parameters.Clear()
                     End If
@@ -639,7 +632,6 @@ GOOUT:
                 dr.Close()
                 cmdTest.CommandText = "Update CarInOut set HandNoIn='" & strHandNo & "' Where CarNo='" & strCarNo & "' And InTime='" & strIntime & "'"
                 cmdTest.ExecuteNonQuery()
-                dr.Close()
             End If
             ' Cards of type strAA keep their balance on the record. Cards of type strBD keep the
             ' card date instead.
@@ -685,12 +677,12 @@ GOOUT:
 
             If intID = 0 Then
                 cmdTest.CommandText = "Insert into CarInOut (CarNo,InTime,OutTime,CardType,CardNo,ParkNo,HandNoOut,Pmoney,PMintues) values ('" & strCarNo & "','" & strIntime & "','" & strOuttime & "',?," & strCardNo & ",?,'" & strHandNo & "'," & dbPayMoney & ",'" & strParkTime & "')"
-                cmdTest.Parameters.AddWithValue("@CardType", If(strCardType, ""))
-                cmdTest.Parameters.AddWithValue("@ParkNo", If(strParkNo, ""))
+                cmdTest.Parameters.AddWithValue("@CardType", strCardType)
+                cmdTest.Parameters.AddWithValue("@ParkNo", strParkNo)
                 cmdTest.ExecuteNonQuery()
                 cmdTest.Parameters.Clear()
             Else
-                cmdTest.CommandText = "Update CarInOut Set OutTime = '" & strOuttime & "',PMoney=" & dbPayMoney & ",HandNoOut='" & strHandNo & "',PMintues='" & strParkTime & "' Where ID =" & CStr(intID)
+                cmdTest.CommandText = "Update CarInOut Set OutTime = '" & strOuttime & "',PMoney=" & dbPayMoney & ",HandNoOut='" & strHandNo & "',PMintues='" & strParkTime & "' Where ID =" & intID
                 cmdTest.ExecuteNonQuery()
             End If
 
@@ -706,7 +698,7 @@ GOOUT:
                     If strParkNo = SysInfo.ParkName(intPaiOut) Then
                         SysInfo.intParkFreeNums(intPaiOut) = SysInfo.intParkFreeNums(intPaiOut) + 1
                         cmdTest.CommandText = "update ParkInfo set FreeParkNums =" & SysInfo.intParkFreeNums(intPaiOut) & " Where ParkNo=?"
-                        cmdTest.Parameters.AddWithValue("@ParkNo", If(SysInfo.ParkID(intPaiOut), ""))
+                        cmdTest.Parameters.AddWithValue("@ParkNo", SysInfo.ParkID(intPaiOut))
                         cmdTest.ExecuteNonQuery()
                         cmdTest.Parameters.Clear()
                     End If
@@ -721,8 +713,8 @@ GOOUT:
             cmdTest.CommandText = "Delete From lastonecar"
             cmdTest.ExecuteNonQuery()
             cmdTest.CommandText = "Insert into lastonecar (CarNo,InTime,OutTime,CardType,CardNo,Parkno,HandNoOut,Pmoney,PMintues) values ('" & strCarNo & "','" & strIntime & "','" & strOuttime & "',?," & strCardNo & ",?,'" & strHandNo & "'," & dbPayMoney & ",'" & strParkTime & "')"
-            cmdTest.Parameters.AddWithValue("@CardType", If(strCardType, ""))
-            cmdTest.Parameters.AddWithValue("@ParkNo", If(strParkNo, ""))
+            cmdTest.Parameters.AddWithValue("@CardType", strCardType)
+            cmdTest.Parameters.AddWithValue("@ParkNo", strParkNo)
 
             cmdTest.ExecuteNonQuery()
             cmdTest.Parameters.Clear()
@@ -748,7 +740,7 @@ GOOUT:
                 If SysInfo.ParkName(intPaiChe) = strParkNo Then
                     SysInfo.intParkFreeNums(intPaiChe) = intDataNums
                     cmdTest.CommandText = "update ParkInfo set FreeParkNums=" & intDataNums & " Where ParkNo=?"
-                    cmdTest.Parameters.AddWithValue("@ParkNo", If(SysInfo.ParkID(intPaiChe), ""))
+                    cmdTest.Parameters.AddWithValue("@ParkNo", SysInfo.ParkID(intPaiChe))
                     cmdTest.ExecuteNonQuery()
                     cmdTest.Parameters.Clear()
                 End If
@@ -829,7 +821,7 @@ GOOUT:
             xStream(ConnID).Write(bsSendData, 0, 18)
 
             cmdTest.CommandText = "Insert into QueryCarTime (ParkNo,HandNo,QueryTime,CarNo,DataType,QGetTime) values (?,'" & strHandNo & "','" & Now.ToString & "','" & strCarNo & "','" & IIf(bsSendData(15) = 1, "进车", IIf(bsSendData(15) = 2, "出车", "无记录")) & "','" & IIf(bsSendData(15) = 3, "N/A", dtInPicker.Value.ToString) & "')"
-            cmdTest.Parameters.AddWithValue("@ParkNo", If(strParkNo, ""))
+            cmdTest.Parameters.AddWithValue("@ParkNo", strParkNo)
             cmdTest.ExecuteNonQuery()
             cmdTest.Parameters.Clear()
         End If
@@ -861,7 +853,7 @@ GOOUT:
             If intINOutType = 13 Then
                 '数据库部分
                 cmdTest.CommandText = "Insert Into ManCLs (ClsDateTime,AllMoney,SFNums,SKNums,StartTime,StopTime,ParkNo,HandNo) Values ('" & Now.ToString & "'," & dbPayMoney & "," & intSFs & "," & intSK & ",'" & strIntime & "','" & strOuttime & "',?,'" & strHandNo & "')"
-                cmdTest.Parameters.AddWithValue("@ParkNo", If(strParkNo, ""))
+                cmdTest.Parameters.AddWithValue("@ParkNo", strParkNo)
                 cmdTest.ExecuteNonQuery()
                 cmdTest.Parameters.Clear()
                 '生成返回的信息
@@ -876,7 +868,7 @@ GOOUT:
         If intINOutType = 19 Then
             '查询一段时间内出车的记录信息查询收费总额
             cmdTest.CommandText = "Select PMoney From CarInOut Where (OutTime >='" & strIntime & "' And OutTime <='" & strOuttime & "') And (ParkNo=?) And (HandNoOut ='" & strHandNo & "')"
-            cmdTest.Parameters.AddWithValue("@ParkNo", If(strParkNo, ""))
+            cmdTest.Parameters.AddWithValue("@ParkNo", strParkNo)
             dr = cmdTest.ExecuteReader()
 
             Dim dbTotalMoney As Double
@@ -894,7 +886,7 @@ GOOUT:
             '完成总额的查询。
 
             cmdTest.CommandText = "Insert into QueryMoney (ParkNo,HandNo,QueryTime,PMoney,PNums,QTime1,QTime2) values (?,'" & strHandNo & "','" & Now.ToString & "'," & dbTotalMoney & "," & intNums & ",'" & strIntime & "','" & strOuttime & "')"
-            cmdTest.Parameters.AddWithValue("@ParkNo", If(strParkNo, ""))
+            cmdTest.Parameters.AddWithValue("@ParkNo", strParkNo)
             cmdTest.ExecuteNonQuery()
             cmdTest.Parameters.Clear()
 
@@ -914,27 +906,27 @@ GOOUT:
             strTemp1 = Hex(Int(dbTotalMoney))
             ' The whole-money part is packed into bytes 10-12, high byte first. Totals of more
             ' than six hex digits leave these bytes zero.
-            If strTemp1.ToString.Length <= 2 Then
+            If strTemp1.Length <= 2 Then
                 bsSendData(10) = &H0
                 bsSendData(11) = &H0
                 bsSendData(12) = "&H" & strTemp1
             Else
-                If strTemp1.ToString.Length = 3 Then
+                If strTemp1.Length = 3 Then
                     bsSendData(10) = &H0
                     bsSendData(11) = "&H" & Mid$(strTemp1, 1, 1)
                     bsSendData(12) = "&H" & Mid$(strTemp1, 2, 2)
                 Else
-                    If strTemp1.ToString.Length = 4 Then
+                    If strTemp1.Length = 4 Then
                         bsSendData(10) = &H0
                         bsSendData(11) = "&H" & Mid$(strTemp1, 1, 2)
                         bsSendData(12) = "&H" & Mid$(strTemp1, 3, 2)
                     Else
-                        If strTemp1.ToString.Length = 5 Then
+                        If strTemp1.Length = 5 Then
                             bsSendData(10) = "&H" & Mid$(strTemp1, 1, 1)
                             bsSendData(11) = "&H" & Mid$(strTemp1, 2, 2)
                             bsSendData(12) = "&H" & Mid$(strTemp1, 4, 2)
                         Else
-                            If strTemp1.ToString.Length = 6 Then
+                            If strTemp1.Length = 6 Then
                                 bsSendData(10) = "&H" & Mid$(strTemp1, 1, 2)
                                 bsSendData(11) = "&H" & Mid$(strTemp1, 3, 2)
                                 bsSendData(12) = "&H" & Mid$(strTemp1, 5, 2)
@@ -1335,7 +1327,7 @@ CloseAll:
 
             cmdTest.Connection = MsConn
             cmdTest.CommandText = "Insert into SysMsg (Msgtime,MsgType,ParkNo,HandNo,PMoney) values ('" & strTime & "'," & intType & ",?,?," & dbMoney & ")"
-            cmdTest.Parameters.AddWithValue("@ParkNo", If(strParkNo, ""))
+            cmdTest.Parameters.AddWithValue("@ParkNo", strParkNo)
             cmdTest.Parameters.AddWithValue("@HandNo", strHandNo & " ")
             cmdTest.ExecuteNonQuery()
             MsConn.Close()
