@@ -27,7 +27,7 @@ Public Class frmHandStatus
         Comm1.CommandText = "select connno from handstatus where HandNo='" & txtHandID.Text & "'"
         rs1 = Comm1.ExecuteReader
         rs1.Read()
-        connno = CInt(rs1(0))
+        connno = rs1(0)
         rs1.Close()
         adoConn1.Close()
 
@@ -62,11 +62,11 @@ Public Class frmHandStatus
 
         ' Decimal digits are read as hex, giving BCD: minute 45 becomes 0x45, hour 13 becomes
         ' 0x13. The same applies to hour, day, month and the two-digit year.
-        xt(10) = CByte("&H" & CStr(Now.Minute)) '分钟
-        xt(11) = CByte("&H" & CStr(Now.Hour)) '小时
-        xt(12) = CByte("&H" & CStr(Now.Day)) '日期
-        xt(13) = CByte("&H" & CStr(Now.Month)) '月
-        xt(14) = CByte("&H" & CStr(Now.Year - 2000)) '年
+        xt(10) = CByte("&H" & Now.Minute) '分钟
+        xt(11) = CByte("&H" & Now.Hour) '小时
+        xt(12) = CByte("&H" & Now.Day) '日期
+        xt(13) = CByte("&H" & Now.Month) '月
+        xt(14) = CByte("&H" & (Now.Year - 2000)) '年
         xt(15) = &H0
         sum = 0
         i = 0
@@ -123,7 +123,7 @@ Public Class frmHandStatus
             Comm.CommandText = "select * from handstatus order by HandNo"
             rs = Comm.ExecuteReader
             While rs.Read
-                lvHandList.Items.Add(CStr(lvHandList.Items.Count + 1))
+                lvHandList.Items.Add(lvHandList.Items.Count + 1)
                 lvHandList.Items(lvHandList.Items.Count - 1).SubItems.Add(Mid(rs.Item("HandNo"), 1, 3))
                 lvHandList.Items(lvHandList.Items.Count - 1).SubItems.Add(Mid(rs.Item("HandNo"), 4, 2))
                 lvHandList.Items(lvHandList.Items.Count - 1).SubItems.Add("")
