@@ -33,7 +33,7 @@ Public Class frmEveryDay
         Dim conn As OleDb.OleDbConnection
         Dim odrdParkValue As OleDb.OleDbDataReader
         Dim strBasePath As String
-        Dim strTempString() As Double
+        Dim dblParkMoney() As Double
         Dim dblTempValue() As Double
         Dim dblTemp As Double
         Dim i As Integer = 0
@@ -69,7 +69,7 @@ Public Class frmEveryDay
             ' Series i - 1 belongs to park i, matching the order they were added in Load.
             chrPark.Series(i - 1).Points.Clear()
         Next
-        ReDim strTempString(SysInfo.intParkNums)
+        ReDim dblParkMoney(SysInfo.intParkNums)
         ReDim dblTempValue(SysInfo.intParkNums)
 
         ' Builds one list row per day from the start date to the end date. The date is carried as
@@ -95,13 +95,13 @@ Public Class frmEveryDay
                     dblTemp = dblTemp + odrdParkValue(0)
                 Loop
                 odrdParkValue.Close()
-                strTempString(i) = dblTemp
+                dblParkMoney(i) = dblTemp
             Next
 
             lvPark.Items.Add(Format(lvPark.Items.Count + 1, "00"))
             lvPark.Items(lvPark.Items.Count - 1).SubItems.Add(strTempDate)
             For i = 1 To SysInfo.intParkNums
-                lvPark.Items(lvPark.Items.Count - 1).SubItems.Add(strTempString(i))
+                lvPark.Items(lvPark.Items.Count - 1).SubItems.Add(dblParkMoney(i))
 
             Next
             ' The next day is found by round-tripping the date string through a DateTimePicker.

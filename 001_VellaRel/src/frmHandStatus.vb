@@ -180,11 +180,11 @@ tagError:
     End Sub
 
 
-    Private Sub frnHandStatus_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+    Private Sub frmHandStatus_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
         isOpen = False
     End Sub
 
-    Private Sub frnHandStatus_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmHandStatus_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         isOpen = True
         timRef.Enabled = True
         ' Only admins may send the clear-data command.

@@ -401,7 +401,7 @@ myExt:
         Dim cmdState As New OleDbCommand
         Dim rdState As OleDbDataReader
         Dim intConnNO As Integer
-        Dim intHandNo As String
+        Dim strHandNo As String
         Dim d1 As New System.Windows.Forms.DateTimePicker
         Dim d2 As New System.Windows.Forms.DateTimePicker
         Dim MSpan As TimeSpan
@@ -415,7 +415,7 @@ myExt:
             d2 = New System.Windows.Forms.DateTimePicker
             intConnNO = rdState.Item(0)
             d1.Value = rdState.Item(1)
-            intHandNo = rdState.Item(2)
+            strHandNo = rdState.Item(2)
             d2.Value = Now()
             MSpan = d2.Value - d1.Value
             ' A device that has sent no update for 240 s (4 min) is treated as offline.
@@ -430,10 +430,10 @@ myExt:
                 '停止相应的线程
                 DataThread(intConnNO).Abort()
                 '发出一个声音通知。将连接断开的事件，添加到消息队列
-                strDataInfo = Now.Date & " " & Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00") & " - 与设备：" & intHandNo & "断开连接。"
+                strDataInfo = Now.Date & " " & Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00") & " - 与设备：" & strHandNo & "断开连接。"
                 ' The hand number's digits are split as text. For example, 12345 gives "123" and
                 ' "45".
-                If SysInfo.IsShowInfo = True Then SaveDataInfo(Now.ToString, 0, Mid(intHandNo, 1, 3), Mid(intHandNo, 4, 2), 0)
+                If SysInfo.IsShowInfo = True Then SaveDataInfo(Now.ToString, 0, Mid(strHandNo, 1, 3), Mid(strHandNo, 4, 2), 0)
 
                 ' Only one device goes offline per tick. The rest of this tick, including the
                 ' display and purge, is skipped, and other stale devices are caught on later

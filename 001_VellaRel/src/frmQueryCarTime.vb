@@ -103,9 +103,9 @@ Public Class frmQueryCarTime
 
         sConn.Close()
         tmEnd.Value = Now
-        Dim semdTime As New TimeSpan
-        semdTime = tmEnd.Value - tmStart.Value
-        lblTime.Text = Format(semdTime.TotalSeconds, "0.00") & " 秒"
+        Dim spendTime As New TimeSpan
+        spendTime = tmEnd.Value - tmStart.Value
+        lblTime.Text = Format(spendTime.TotalSeconds, "0.00") & " 秒"
         cmdExport.Enabled = True
         Exit Sub
 QueryFailed:
@@ -220,10 +220,10 @@ QueryFailed:
 
         dtp2.Value = Now
 
-        Dim semdTime As New TimeSpan
-        semdTime = dtp2.Value - dtp1.Value
+        Dim spendTime As New TimeSpan
+        spendTime = dtp2.Value - dtp1.Value
         Me.Cursor = System.Windows.Forms.Cursors.Default
-        MsgBox("数据导出到EXCEL成功！共耗时：" & Format(semdTime.TotalSeconds, "0.00") & "秒" & Chr(13) & Chr(10) & "（系统导出准备约1秒钟，以后每秒约处理100条左右记录。）")
+        MsgBox("数据导出到EXCEL成功！共耗时：" & Format(spendTime.TotalSeconds, "0.00") & "秒" & Chr(13) & Chr(10) & "（系统导出准备约1秒钟，以后每秒约处理100条左右记录。）")
         Exit Sub
 ExportFailed:
         If objDoc IsNot Nothing Then objDoc.Close(False)

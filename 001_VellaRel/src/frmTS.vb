@@ -46,12 +46,12 @@ Public Class frmTS
         End If
         Dim cnData As New OleDb.OleDbConnection
         Dim cmdData As New OleDb.OleDbCommand
-        Dim strAddie As String = Application.StartupPath
+        Dim strPath As String = Application.StartupPath
         Dim tp As New DateTimePicker
         Dim tp2 As New DateTimePicker
         tp.Value = Now
 
-        cnData.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strAddie & "\\asdpark.mdb"
+        cnData.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strPath & "\\asdpark.mdb"
         On Error GoTo QueryFailed
         cnData.Open()
         cmdData.Connection = cnData
@@ -159,11 +159,11 @@ QueryFailed:
         ' Cancelling the dialog leaves FileName empty, which ends here.
         If cdSave.FileName = "" Or InStr(cdSave.FileName.ToLower, ".xls") = 0 Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
-        Dim strAddie As String = Application.StartupPath
+        Dim strPath As String = Application.StartupPath
         ' temp.xlsx from the startup folder is copied over the chosen file. The template must
         ' contain a sheet named "sheet1".
         On Error GoTo ExportFailed
-        FileCopy(strAddie & "\temp.xlsx", cdSave.FileName)
+        FileCopy(strPath & "\temp.xlsx", cdSave.FileName)
         Dim tp As New DateTimePicker
         Dim tp2 As New DateTimePicker
         tp.Value = Now
@@ -260,9 +260,9 @@ ExportFailed:
         Me.Cursor = Cursors.WaitCursor
         Dim cnData As New OleDb.OleDbConnection
         Dim cmdData As New OleDb.OleDbCommand
-        Dim strAddie As String = Application.StartupPath
+        Dim strPath As String = Application.StartupPath
 
-        cnData.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strAddie & "\\asdpark.mdb"
+        cnData.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strPath & "\\asdpark.mdb"
         On Error GoTo DeleteFailed
         cnData.Open()
         cmdData.Connection = cnData
@@ -287,9 +287,9 @@ DeleteFailed:
         Me.Cursor = Cursors.WaitCursor
         Dim cnData As New OleDb.OleDbConnection
         Dim cmdData As New OleDb.OleDbCommand
-        Dim strAddie As String = Application.StartupPath
+        Dim strPath As String = Application.StartupPath
 
-        cnData.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strAddie & "\\asdpark.mdb"
+        cnData.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strPath & "\\asdpark.mdb"
         On Error GoTo DeleteFailed
         cnData.Open()
         cmdData.Connection = cnData
@@ -344,9 +344,9 @@ DeleteFailed:
 
         Dim cnData As New OleDb.OleDbConnection
         Dim cmdData As New OleDb.OleDbCommand
-        Dim strAddie As String = Application.StartupPath
+        Dim strPath As String = Application.StartupPath
 
-        cnData.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strAddie & "\\asdpark.mdb"
+        cnData.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strPath & "\\asdpark.mdb"
         cnData.Open()
         cmdData.Connection = cnData
 

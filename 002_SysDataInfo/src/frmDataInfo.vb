@@ -52,8 +52,8 @@ Public NotInheritable Class frmDataInfo
         On Error GoTo Err1
         oConn = New OleDbConnection
         oCmd = New OleDbCommand
-        Dim strXsdPath As String = Application.StartupPath
-        oConn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strXsdPath & "\\asdpark.mdb"
+        Dim strDBPath As String = Application.StartupPath
+        oConn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0 ;Data Source=" & strDBPath & "\\asdpark.mdb"
         oConn.Open()
         oCmd.Connection = oConn
 
