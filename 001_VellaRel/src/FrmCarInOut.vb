@@ -450,7 +450,7 @@ ExportFailed:
 
     Private Sub tsDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsDelOne.Click
         If txtCarNo.Text = "" Then Exit Sub
-        If MsgBox("确认要删除，车牌号为：" & txtCarNo.Text & ",进出时间为：" & txtInTime.Text & "记录？" & Chr(13) & Chr(10) & "本操作不可还原，请慎重操作。", vbYesNo + vbDefaultButton2, "删除数据") = vbNo Then Exit Sub
+        If MsgBox("确认要删除，车牌号为：" & txtCarNo.Text & ",进出时间为：" & txtInTime.Text & "记录？" & vbCrLf & "本操作不可还原，请慎重操作。", vbYesNo + vbDefaultButton2, "删除数据") = vbNo Then Exit Sub
 
         Dim OneConnection As OleDbConnection
         Dim OneCommand As OleDbCommand
@@ -497,7 +497,7 @@ DeleteFailed:
         ' Filters are read from the controls as they are now, not from the settings of the last
         ' query shown.
         If txtCarNo.Text = "" Then Exit Sub
-        If MsgBox("本操作将删除全部符合条件的数据，确认删除？" & Chr(13) & Chr(10) & "本操作不可还原，请慎重操作。", vbYesNo + vbDefaultButton2, "删除数据") = vbNo Then Exit Sub
+        If MsgBox("本操作将删除全部符合条件的数据，确认删除？" & vbCrLf & "本操作不可还原，请慎重操作。", vbYesNo + vbDefaultButton2, "删除数据") = vbNo Then Exit Sub
 
         Dim OneConnection As OleDbConnection
         Dim OneCommand As OleDbCommand

@@ -230,21 +230,21 @@ tagError:
         ' The reply is parsed line by line, and each label must start its line. The value starts
         ' one character after the label and runs to CR. For example, "车场名称:东区" with CR at 8 gives
         ' Mid(…, 6, 2) = "东区". Each field then drops through LF.
-        tsParkName.Text = Mid(strin, InStr(strin, "车场名称") + 5, InStr(strin, Chr(13)) - 6)
-        strin = Mid(strin, InStr(strin, Chr(10)) + 1)
+        tsParkName.Text = Mid(strin, InStr(strin, "车场名称") + 5, InStr(strin, vbCr) - 6)
+        strin = Mid(strin, InStr(strin, vbLf) + 1)
 
-        tsHandNo.Text = Mid(strin, InStr(strin, "手持机") + 4, InStr(strin, Chr(13)) - 5)
-        strin = Mid(strin, InStr(strin, Chr(10)) + 1)
+        tsHandNo.Text = Mid(strin, InStr(strin, "手持机") + 4, InStr(strin, vbCr) - 5)
+        strin = Mid(strin, InStr(strin, vbLf) + 1)
 
-        tsTime1.Text = Mid(strin, InStr(strin, "首笔数据时间") + 7, InStr(strin, Chr(13)) - 8)
-        strin = Mid(strin, InStr(strin, Chr(10)) + 1)
+        tsTime1.Text = Mid(strin, InStr(strin, "首笔数据时间") + 7, InStr(strin, vbCr) - 8)
+        strin = Mid(strin, InStr(strin, vbLf) + 1)
 
-        tsTime2.Text = Mid(strin, InStr(strin, "末笔数据时间") + 7, InStr(strin, Chr(13)) - 8)
-        strin = Mid(strin, InStr(strin, Chr(10)) + 1)
+        tsTime2.Text = Mid(strin, InStr(strin, "末笔数据时间") + 7, InStr(strin, vbCr) - 8)
+        strin = Mid(strin, InStr(strin, vbLf) + 1)
 
         ' Two lines are skipped before the total amount line, whose value runs to CR or the end.
-        strin = Mid(strin, InStr(strin, Chr(10)) + 1)
-        strin = Mid(strin, InStr(strin, Chr(10)) + 1)
+        strin = Mid(strin, InStr(strin, vbLf) + 1)
+        strin = Mid(strin, InStr(strin, vbLf) + 1)
         tsMoney.Text = Mid(Split(strin, vbCr)(0), InStr(strin, "总收费金额") + 6)
         Exit Function
 tagError:

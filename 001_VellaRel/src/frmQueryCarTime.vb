@@ -223,7 +223,7 @@ QueryFailed:
         Dim spendTime As New TimeSpan
         spendTime = dtp2.Value - dtp1.Value
         Me.Cursor = System.Windows.Forms.Cursors.Default
-        MsgBox("数据导出到EXCEL成功！共耗时：" & Format(spendTime.TotalSeconds, "0.00") & "秒" & Chr(13) & Chr(10) & "（系统导出准备约1秒钟，以后每秒约处理100条左右记录。）")
+        MsgBox("数据导出到EXCEL成功！共耗时：" & Format(spendTime.TotalSeconds, "0.00") & "秒" & vbCrLf & "（系统导出准备约1秒钟，以后每秒约处理100条左右记录。）")
         Exit Sub
 ExportFailed:
         If objDoc IsNot Nothing Then objDoc.Close(False)
@@ -244,7 +244,7 @@ ExportFailed:
     End Sub
 
     Private Sub tsDelOne_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsDelOne.Click
-        If MsgBox("确认要删除，车场：" & txtPark.Text & "，手持机：" & txtHand.Text & Chr(13) & Chr(10) & "查询时间为：" & txtTime.Text & "的记录？" & Chr(13) & Chr(10) & "本操作不可还原，请慎重操作。", 4 + 256, "删除数据") = MsgBoxResult.No Then Exit Sub
+        If MsgBox("确认要删除，车场：" & txtPark.Text & "，手持机：" & txtHand.Text & vbCrLf & "查询时间为：" & txtTime.Text & "的记录？" & vbCrLf & "本操作不可还原，请慎重操作。", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "删除数据") = MsgBoxResult.No Then Exit Sub
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         Dim sConn As New OleDb.OleDbConnection()
         Dim sComm As New OleDb.OleDbCommand()
@@ -297,7 +297,7 @@ DeleteFailed:
     End Sub
 
     Private Sub tsDelAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsDelAll.Click
-        If MsgBox("确认要删除所有的记录？" & Chr(13) & Chr(10) & "本操作不可还原，请慎重操作。", 4 + 256, "删除数据") = MsgBoxResult.No Then Exit Sub
+        If MsgBox("确认要删除所有的记录？" & vbCrLf & "本操作不可还原，请慎重操作。", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "删除数据") = MsgBoxResult.No Then Exit Sub
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         Dim sConn As New OleDb.OleDbConnection()
         Dim sComm As New OleDb.OleDbCommand()
